@@ -8,6 +8,7 @@ Partial Class frmMainID
         DataPictureBox
         TextLabel
         FreePictureBox
+        LandscapePanel = ShapedPanel
     End Enum
     Private Enum DateTimeFormats
         DateOnly

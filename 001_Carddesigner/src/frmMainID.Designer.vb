@@ -298,6 +298,7 @@ Partial Class frmMainID
         'ToolStripContainer1.TopToolStripPanel
         '
         Me.ToolStripContainer1.TopToolStripPanel.BackColor = System.Drawing.SystemColors.InactiveCaption
+        Me.ToolStripContainer1.TopToolStripPanel.AutoSize = False
         Me.ToolStripContainer1.TopToolStripPanel.Controls.Add(Me.menuMain)
         Me.ToolStripContainer1.TopToolStripPanel.Controls.Add(Me.toolstripControl)
         Me.ToolStripContainer1.TopToolStripPanel.Controls.Add(Me.toolstripAddItems)
