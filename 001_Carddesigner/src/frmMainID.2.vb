@@ -72,6 +72,7 @@ Partial Public Class frmMainID
         Next
 
         subClearItemPropertiesDisplay()
+        If Not InitProject Is Nothing Then fnOpenProject(InitProject)
 
     End Sub
 
@@ -89,6 +90,7 @@ Partial Public Class frmMainID
                         objRowPrinter("Value") = Me.tscomboPrinters.Text
                         objDatatable.Rows.Add(objRowPrinter)
                     End If
+                    If Not strProjectName Is Nothing Then objDatatable.Rows.Add("Project", strProjectName)
 
                     'Call Serializer 
                     Dim abytTabelData As Byte() = fnSerializeDatatable(objDatatable)

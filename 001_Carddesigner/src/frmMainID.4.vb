@@ -51,7 +51,7 @@ Partial Public Class frmMainID
                         DataLabel1.DataItem = dR("DataItem").ToString
                         DataLabel1.Text = dR("Text").ToString
                         Using vFont As New Font(dR("FontName").ToString, CSng(dR("FontSize")), CType(dR("FontStyle"), FontStyle))
-                            DataLabel1.Font = vFont
+                            DataLabel1.Font = vFont.Clone
                         End Using
                         DataLabel1.TextAlign = CType(dR("TextAlign"), ContentAlignment)
                         DataLabel1.ForeColor = Color.FromArgb(CInt(dR("FontForeColor")))
@@ -95,7 +95,7 @@ Partial Public Class frmMainID
                         DateTimeLabel1.Text = Format(Now, strShort)
 
                         Using vFont As New Font(dR("FontName").ToString, CSng(dR("FontSize")), CType(dR("FontStyle"), FontStyle))
-                            DateTimeLabel1.Font = vFont
+                            DateTimeLabel1.Font = vFont.Clone
                         End Using
                         DateTimeLabel1.TextAlign = CType(dR("TextAlign"), ContentAlignment)
                         DateTimeLabel1.ForeColor = Color.FromArgb(CInt(dR("FontForeColor")))
@@ -120,7 +120,7 @@ Partial Public Class frmMainID
                         TextLabel1.DisplayText = dR("DisplayText").ToString
                         TextLabel1.Text = dR("Text").ToString
                         Using vFont As New Font(dR("FontName").ToString, CSng(dR("FontSize")), CType(dR("FontStyle"), FontStyle))
-                            TextLabel1.Font = vFont
+                            TextLabel1.Font = vFont.Clone
                         End Using
                         TextLabel1.TextAlign = CType(dR("TextAlign"), ContentAlignment)
                         TextLabel1.ForeColor = Color.FromArgb(CInt(dR("FontForeColor")))

@@ -85,7 +85,6 @@ Partial Public Class frmMainID
                         dr("TextAlign") = CInt(l.TextAlign)
                     Case TypeOf c Is DataPictureBox
                         dr("Tip") = CInt(ControlTypes.DataPictureBox)
-                        dr("DataItem") = "Picture"
                         dr("DisplayText") = DirectCast(c, DataPictureBox).DisplayText
                     Case TypeOf c Is FreePictureBox
                         dr("Tip") = CInt(ControlTypes.FreePictureBox)
@@ -100,5 +99,19 @@ Partial Public Class frmMainID
         End Try
         Return True
     End Function
+
+    ' Mono's print preview gives its print button no action (it only writes "do print here" to the
+    ' console), so that button is given one here: it prints the previewed document. The .NET
+    ' preview has no ToolBar, so nothing is added there.
+    Private Sub PrintPreviewDialog1_Load(sender As Object, e As EventArgs) Handles PrintPreviewDialog1.Load
+        For Each bar As ToolBar In PrintPreviewDialog1.Controls.OfType(Of ToolBar)()
+            RemoveHandler bar.ButtonClick, AddressOf subPreviewButtonClick
+            AddHandler bar.ButtonClick, AddressOf subPreviewButtonClick
+        Next
+    End Sub
+
+    Private Sub subPreviewButtonClick(sender As Object, e As ToolBarButtonClickEventArgs)
+        If TypeOf e.Button.Tag Is Integer AndAlso CInt(e.Button.Tag) = 0 Then PrintPreviewDialog1.Document.Print()
+    End Sub
 
 End Class

@@ -795,6 +795,7 @@ Partial Class frmMainID
         '
         'tstextLabelText
         '
+        Me.tstextLabelText.TextBox.MinimumSize = New System.Drawing.Size(250, 0)
         Me.tstextLabelText.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.tstextLabelText.MaxLength = 200
         Me.tstextLabelText.Name = "tstextLabelText"

@@ -65,7 +65,7 @@ Public Class frmAccessLevels
         End If
         ' Locks, hours, days and holidays stay read-only until Add or Edit unlocks them. editEnd
         ' locks them again.
-        dgvLocks.Columns("colselect").ReadOnly = True
+        dgvLocks.Columns("colSelect").ReadOnly = True
         gbHours.Enabled = False
         gbDays.Enabled = False
         cbHolidays.Enabled = False
@@ -85,7 +85,7 @@ Public Class frmAccessLevels
             btnEdit.Enabled = False
             btnDel.Enabled = False
             dgvAL.Enabled = False
-            dgvLocks.Columns("colselect").ReadOnly = False
+            dgvLocks.Columns("colSelect").ReadOnly = False
             gbHours.Enabled = True
             gbDays.Enabled = True
             cbHolidays.Enabled = True
@@ -178,7 +178,7 @@ Public Class frmAccessLevels
                     dgvAL.CurrentCell = dgvAL.Item("colAL", rowIndex)
                 End If
             End If
-            dgvLocks.Columns("colselect").ReadOnly = True
+            dgvLocks.Columns("colSelect").ReadOnly = True
             gbHours.Enabled = False
             gbDays.Enabled = False
             cbHolidays.Enabled = False
@@ -286,7 +286,8 @@ Public Class frmAccessLevels
         Dim r As Integer
         Dim d As Integer
 
-        If Not IsNothing(dgvAL.CurrentRow) Then
+        ' Under Mono a row is entered while Rows.Add runs, before its values are set.
+        If Not IsNothing(dgvAL.CurrentRow) AndAlso Not IsNothing(dgvAL.CurrentRow.Cells("colID").Value) Then
             btnEdit.Enabled = True
             txtAL.Text = dgvAL.CurrentRow.Cells("colAL").Value.ToString
 
@@ -340,7 +341,7 @@ Public Class frmAccessLevels
 
         btnAdd.Text = My.Resources.btnSave
         btnExit.Text = My.Resources.btnCancel
-        dgvLocks.Columns("colselect").ReadOnly = False
+        dgvLocks.Columns("colSelect").ReadOnly = False
         gbHours.Enabled = True
         gbDays.Enabled = True
         cbHolidays.Enabled = True

@@ -13,8 +13,8 @@ Public Class frmDatabase
             Dim currPath, currBackupPath As String
             Dim formattedDate As String
             Dim MyFiles() As String
-            currPath = My.Application.Info.DirectoryPath & "\database\"
-            currBackupPath = My.Application.Info.DirectoryPath & "\database\Backup\"
+            currPath = My.Application.Info.DirectoryPath & "\Database\"
+            currBackupPath = My.Application.Info.DirectoryPath & "\Database\Backup\"
 
             If Not Directory.Exists(currBackupPath) Then
                 Directory.CreateDirectory(currBackupPath)
@@ -55,7 +55,7 @@ Public Class frmDatabase
         Dim newDb As New Microsoft.Office.Interop.Access.Dao.DBEngine
         Dim sourceFile As String
         Dim destFile As String
-        OpenFileDialog1.InitialDirectory = My.Application.Info.DirectoryPath & "\database"
+        OpenFileDialog1.InitialDirectory = My.Application.Info.DirectoryPath & "\Database"
         OpenFileDialog1.Filter = "Access files (*.accdb)|*.accdb"
 
         Try
@@ -65,7 +65,7 @@ Public Class frmDatabase
                 ' SafeFileName holds only the name, so the folder chosen in the dialog is dropped
                 ' and the file always resolves inside the database folder.
                 sourceFile = OpenFileDialog1.SafeFileName
-                sourceFile = My.Application.Info.DirectoryPath & "\database\" & sourceFile
+                sourceFile = My.Application.Info.DirectoryPath & "\Database\" & sourceFile
             Else
                 Return
             End If
@@ -75,7 +75,7 @@ Public Class frmDatabase
                 destFile = OpenFileDialog1.SafeFileName
                 ' ".temp" is appended to the whole name, so "Main.accdb" becomes
                 ' "Main.accdb.temp".
-                destFile = My.Application.Info.DirectoryPath & "\database\" & destFile & ".temp"
+                destFile = My.Application.Info.DirectoryPath & "\Database\" & destFile & ".temp"
             Else
                 Return
             End If

@@ -100,7 +100,7 @@ Partial Public Class frmLocks
 
 		' Columns are looked up by name. A renamed column makes the lookup return Nothing and
 		' these lines throw.
-		dgvLocks.Columns("LOCKNAME").AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
+		dgvLocks.Columns("LockName").AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
 		dgvAutoOpen.Columns("colAction").AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
 		dgvAutoOpen.Columns("colTime").Width = 70
 

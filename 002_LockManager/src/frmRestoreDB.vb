@@ -43,7 +43,7 @@ Public Class frmRestoreDB
         Dim destDir As String
         Dim backupDir As String
         Dim noSelection As Boolean = True
-        seedDir = My.Application.Info.DirectoryPath & "\database\"
+        seedDir = My.Application.Info.DirectoryPath & "\Database\"
         destDir = lblDBLocation.Text
         'Proveri dali ova postoi
 

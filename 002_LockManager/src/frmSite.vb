@@ -25,7 +25,7 @@ Public Class frmSite
     Private Sub frmSite_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
         ' Each .accdb file in the database folder is one site, listed by file name without
         ' extension. For example, "North.accdb" is listed as "North".
-        Dim files As String() = IO.Directory.GetFiles(My.Application.Info.DirectoryPath & "\database\", "*.accdb")
+        Dim files As String() = IO.Directory.GetFiles(My.Application.Info.DirectoryPath & "\Database\", "*.accdb")
         g_FormSettings(Me)
         pnlSite.Visible = False
 

@@ -17,6 +17,8 @@ Partial Friend Class MyApplication
 
     Private Sub MyApplication_Startup(ByVal sender As Object, ByVal e As Microsoft.VisualBasic.ApplicationServices.StartupEventArgs) Handles Me.Startup
 
+        USBReader = New DesktopReader.Reader
+        PROX_USB_X_Reader = New PROX_USB_X
         modDB.ReadDBType()
         My.Application.ChangeUICulture(My.Settings.Language)
         ' Any unlisted language falls back to column L1.
@@ -38,9 +40,28 @@ Partial Friend Class MyApplication
             Case Else
                 gstrLanguageCol = "L1"
         End Select
-
+        ReadOEM()
+        subLoadTexts()
 
         subGetSettings()
+    End Sub
+
+    ''' <summary>
+    ''' Texts the code reads from variables: the automatic actions by their codes (resources
+    ''' AutomaticActions&lt;code&gt;) and the weekday names.
+    ''' </summary>
+    Friend Shared Sub subLoadTexts()
+        dicAutomaticActions.Clear()
+        For Each code As Byte In New Byte() {0, 166, 168, 170, 175, 200, 204, 207}
+            dicAutomaticActions.Add(code, My.Resources.ResourceManager.GetString("AutomaticActions" & code, My.Resources.Culture))
+        Next
+        strMonday = My.Resources.cbMonday
+        strTuesday = My.Resources.cbTuesday
+        strWednesday = My.Resources.cbWednesday
+        strThursday = My.Resources.cbThursday
+        strFriday = My.Resources.cbFriday
+        strSaturday = My.Resources.cbSaturday
+        strSunday = My.Resources.cbSunday
     End Sub
 
 End Class

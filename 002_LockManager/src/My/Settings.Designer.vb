@@ -123,6 +123,42 @@ Namespace My
                 Me("LastSiteOpen") = value
             End Set
         End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("")>  _
+        Public Property RepositoryFolder() As String
+            Get
+                Return CType(Me("RepositoryFolder"),String)
+            End Get
+            Set
+                Me("RepositoryFolder") = value
+            End Set
+        End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("")>  _
+        Public Property ZIPPassword() As String
+            Get
+                Return CType(Me("ZIPPassword"),String)
+            End Get
+            Set
+                Me("ZIPPassword") = value
+            End Set
+        End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("")>  _
+        Public Property DefaultCardPrinter() As String
+            Get
+                Return CType(Me("DefaultCardPrinter"),String)
+            End Get
+            Set
+                Me("DefaultCardPrinter") = value
+            End Set
+        End Property
     End Class
 End Namespace
 
