@@ -101,8 +101,9 @@ Partial Public Class frmMainID
     End Function
 
     ' Mono's print preview gives its print button no action (it only writes "do print here" to the
-    ' console), so that button is given one here: it prints the previewed document. The .NET
-    ' preview has no ToolBar, so nothing is added there.
+    ' console), so that button is given one here: it prints the previewed document to the printer,
+    ' not to the preview's controller that the preview leaves on the document. The .NET preview
+    ' has no ToolBar, so nothing is added there.
     Private Sub PrintPreviewDialog1_Load(sender As Object, e As EventArgs) Handles PrintPreviewDialog1.Load
         For Each bar As ToolBar In PrintPreviewDialog1.Controls.OfType(Of ToolBar)()
             RemoveHandler bar.ButtonClick, AddressOf subPreviewButtonClick
@@ -111,7 +112,10 @@ Partial Public Class frmMainID
     End Sub
 
     Private Sub subPreviewButtonClick(sender As Object, e As ToolBarButtonClickEventArgs)
-        If TypeOf e.Button.Tag Is Integer AndAlso CInt(e.Button.Tag) = 0 Then PrintPreviewDialog1.Document.Print()
+        If TypeOf e.Button.Tag Is Integer AndAlso CInt(e.Button.Tag) = 0 Then
+            PrintPreviewDialog1.Document.PrintController = New Printing.StandardPrintController
+            PrintPreviewDialog1.Document.Print()
+        End If
     End Sub
 
 End Class

@@ -9,7 +9,7 @@ Public Class frmAbout
         Dim strVersion As String
         subResourcesInitialization(Me, 0, Me.Name)
         strVersion = My.Application.Info.Version.ToString
-        Me.PictureBox1.Image = System.Drawing.Image.FromFile(My.Application.Info.DirectoryPath & "\AppLogo.jpg")
+        Me.PictureBox1.Image = System.Drawing.Image.FromFile(My.Application.Info.DirectoryPath & "/AppLogo.jpg")
         Me.lblAppInfo.Text = OEM.SoftwareName & " " & My.Application.Info.Version.ToString
         Me.lblCompany.Text = OEM.Company
         Me.lblWeb.Text = OEM.CompanyWeb

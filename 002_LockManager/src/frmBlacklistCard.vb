@@ -364,7 +364,8 @@ Public Class frmBlacklistCard
     End Sub
 
     Private Sub dgvCards_CurrentCellChanged(sender As Object, e As EventArgs) Handles dgvCards.CurrentCellChanged
-        If IsNothing(dgvCards.CurrentRow) Then Exit Sub
+        ' Under Mono a row is entered while Rows.Add runs, before its values are set.
+        If IsNothing(dgvCards.CurrentRow) OrElse IsNothing(dgvCards.CurrentRow.Cells("colValidTo").Value) Then Exit Sub
         ' Copies the hidden Valid to date into the picker; an empty value keeps the current date.
         If dgvCards.CurrentRow.Cells("colValidTo").Value.ToString = "" Then Exit Sub
         dtpToD.Value = dgvCards.CurrentRow.Cells("colValidTo").Value

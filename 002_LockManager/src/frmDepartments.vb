@@ -174,7 +174,8 @@ Public Class frmDepartments
     End Sub
 
     Private Sub dgvDepartments_CurrentCellChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dgvDepartments.CurrentCellChanged
-        If Not IsNothing(dgvDepartments.CurrentRow) Then
+        ' Under Mono a row is entered while Rows.Add runs, before its values are set.
+        If Not IsNothing(dgvDepartments.CurrentRow) AndAlso Not IsNothing(dgvDepartments.CurrentRow.Cells("NAME").Value) Then
             txtDepartmentName.Text = dgvDepartments.CurrentRow.Cells("NAME").Value.ToString
         End If
     End Sub

@@ -91,6 +91,9 @@ Partial Public Class frmLocks
 	End Sub
 
 	Private Sub frmLocks_Load(sender As Object, e As System.EventArgs) Handles Me.Load
+		' Mono makes the form's BindingContext at its first use (the first combo edit) and then moves
+		' every grid's current cell; made here, before the grids are filled, it moves nothing.
+		Dim bindings As BindingContext = BindingContext
 		' The query is set on the shared cmd before FillTable, which receives only the target
 		' table name.
 		cmd.CommandText = "select * from holidays order by datefrom asc"

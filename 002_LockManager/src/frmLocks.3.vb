@@ -142,7 +142,7 @@ Partial Public Class frmLocks
             RefreshLocks()
             ' Row index is taken as LOCKID minus one, which holds only while RefreshLocks lists
             ' locks from LOCKID 1 upward with no gaps; LOCKID 3 selects row 2.
-            dgvLocks.CurrentCell = dgvLocks.Item("lockID", intLockID - 1)
+            dgvLocks.CurrentCell = dgvLocks.Item("LockID", intLockID - 1)
             intLock = intLockID
 
             Call WriteProgramLOG("EDITLOCK", 0, 0)

@@ -55,8 +55,9 @@ Partial Public Class frmLocks
     Private Sub dgvLocks_CurrentCellChanged(ByVal sender As Object, ByVal e As EventArgs) Handles dgvLocks.CurrentCellChanged
         Try
             If firstStart = True Then Exit Sub
-            ' CurrentCell is Nothing when the grid is empty or the selection is cleared.
-            If IsNothing(dgvLocks.CurrentCell) Then Exit Sub
+            ' CurrentCell is Nothing when the grid is empty or the selection is cleared. Under Mono
+            ' the first Rows.Add makes its row current before the row's values are set.
+            If IsNothing(dgvLocks.CurrentCell) OrElse IsNothing(dgvLocks.CurrentRow.Cells("lockID").Value) Then Exit Sub
 
 
             editLock = dgvLocks.CurrentRow.Cells("LockName").Value.ToString

@@ -11,7 +11,7 @@ Public Class frmLogin
         Try
             Dim sender As Object = Me
             subResourcesInitialization(sender, 0, Me.Name)
-            PictureLogo.ImageLocation = My.Application.Info.DirectoryPath + "\AppLogo.jpg"
+            PictureLogo.ImageLocation = My.Application.Info.DirectoryPath + "/AppLogo.jpg"
         Catch ex As Exception
         End Try
     End Sub

@@ -37,7 +37,7 @@ Public Class frmMain
     ''' </summary>
     Private Sub subOpen(frm As Form)
         Try
-            frm.ShowDialog()
+            frm.ShowDialog(Me)
         Catch ex As Exception
             MsgBox("Error in " & MethodBase.GetCurrentMethod().Name & ", Exception:  ," & ex.Message)
         End Try

@@ -163,7 +163,8 @@ Public Class frmTokens
     End Sub
 
     Private Sub dgvDepartments_CurrentCellChanged(sender As Object, e As EventArgs) Handles dgvTokens.CurrentCellChanged
-        If Not IsNothing(dgvTokens.CurrentRow) Then
+        ' Under Mono a row is entered while Rows.Add runs, before its values are set.
+        If Not IsNothing(dgvTokens.CurrentRow) AndAlso Not IsNothing(dgvTokens.CurrentRow.Cells("colName").Value) Then
             txtTokenName.Text = dgvTokens.CurrentRow.Cells("colName").Value.ToString
         End If
     End Sub

@@ -351,7 +351,7 @@ Partial Public Class frmUSBLock
                         If Not IsNothing(drBusiness) Then
                             strName = drBusiness("users.name").ToString
                         End If
-                        dgvBLEvents.Rows.Add({strEvent, datvreme, strStart, strEnd, strName})
+                        dgvBLEvents.Rows.Add({strEvent, datvreme, strStart, strEnd})
                     ElseIf bytEvents(intEvents + 0) = &HFF Then
                         '.EndOfdata
                         Exit For

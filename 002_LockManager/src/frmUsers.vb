@@ -150,7 +150,7 @@ Public Class frmUsers
         cboSearchCardID.Items.Clear()
         userCount = 0
         For Each oRow As DataRow In tblUsers.Rows
-            dgvUsers.Rows.Add(oRow("USERS.REDBR"), oRow("USERS.NAME"), oRow("CARDID"))
+            dgvUsers.Rows.Insert(dgvUsers.Rows.Count, oRow("USERS.REDBR"), oRow("USERS.NAME"), oRow("CARDID"))
             cboSearchUser.Items.Add(oRow("USERS.NAME"))
             cboSearchCardID.Items.Add(oRow("CARDID"))
             dgvUsers.Rows(dgvUsers.Rows.Count - 1).Tag = oRow("USERS.REDBR").ToString

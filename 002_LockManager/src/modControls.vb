@@ -109,6 +109,8 @@ Module modControls
         Inherits PickerEditingControl
         Public Sub New()
             Format = DateTimePickerFormat.Short
+            ' Up/down arrows: Mono's drop-down calendar draws no days.
+            ShowUpDown = True
         End Sub
 
         Public Overrides Function GetEditingControlFormattedValue(ByVal context As DataGridViewDataErrorContexts) As Object

@@ -222,6 +222,10 @@ Module modFunkcii
             My.Settings.RepositoryFolder = SyncOptions.Folder
             My.Settings.ZIPPassword = If(String.IsNullOrEmpty(SyncOptions.ZIPPassword), "", New Simple3DES().EncryptData(SyncOptions.ZIPPassword))
             My.Settings.DefaultCardPrinter = gstrDefaultCardPrinter
+            ' Mono writes a setting left at its default as empty, which a Date cannot read back.
+            For Each p As Configuration.SettingsProperty In My.Settings.Properties
+                My.Settings(p.Name) = My.Settings(p.Name)
+            Next
             My.Settings.Save()
         Catch ex As Exception
             MsgBox(My.Resources.FailSaveSettings & vbCrLf & ex.Message)

@@ -65,6 +65,9 @@ Public Class FunkciiTests
         Assert.Equal("/tmp/repository", SyncOptions.Folder)
         Assert.Equal("zip pass", SyncOptions.ZIPPassword)
         Assert.Equal("PDF", gstrDefaultCardPrinter)
+        ' Settings this test never read keep their values (frmUpdate reads these).
+        Assert.NotEqual(Date.MinValue, Global.LockManager.My.Settings.AutoCheckLastDate)
+        Assert.NotEqual("", Global.LockManager.My.Settings.AutoCheckPeriod)
     End Sub
 
     <Fact>

@@ -1,5 +1,3 @@
-Imports LockManager
-
 ''' <summary>
 ''' Each report of frmReports: the data it hands to the report holds the rows its filter selects.
 ''' </summary>
@@ -29,7 +27,7 @@ Public Class ReportTests
         Next
     End Sub
 
-    ''' <summary>Runs the SQL on the program's own command, its values as parameters.</summary>
+    ''' <summary>Runs the SQL on the program's own command, its values as parameters; a SELECT gives its first value.</summary>
     Private Shared Function Exec(ByVal sql As String, ByVal ParamArray values() As Object) As Object
         cmd.CommandText = sql
         cmd.Parameters.Clear()
@@ -38,7 +36,8 @@ Public Class ReportTests
         Next
         con.Open()
         Try
-            Return cmd.ExecuteScalar
+            If sql.StartsWith("SELECT") Then Return cmd.ExecuteScalar
+            Return cmd.ExecuteNonQuery
         Finally
             cmd.Parameters.Clear()
             con.Close()
