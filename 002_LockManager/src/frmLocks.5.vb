@@ -57,7 +57,7 @@ Partial Public Class frmLocks
                 End If
             Next
 
-            Dim emptyBytes() As Byte = AllFFBytes
+            Dim emptyBytes() As Byte = AllFFBytes.Clone()
 
             Dim key(15) As Byte
             Array.Copy(HEP, key, 12)

@@ -18,7 +18,7 @@ Partial Public Class frmUSBLock
             ' Add to blacklist sub-command 
             arToSend(3) = &H7
             iCardID = CType(dgvCards.CurrentRow.Cells("colCardID").Value, UInteger)
-            Dim arSwap = AllFFBytes
+            Dim arSwap As Byte() = AllFFBytes.Clone()
             ' SWAP card id bytes
             Dim arCardIDBytes() As Byte = BitConverter.GetBytes(iCardID)
             Array.Copy(arCardIDBytes, arSwap, 4)
@@ -92,7 +92,7 @@ Partial Public Class frmUSBLock
             arToSend(3) = &H8
 
             iCardID = CType(dgvCards.CurrentRow.Cells("colCardID").Value, UInteger)
-            Dim arSwap = AllFFBytes
+            Dim arSwap As Byte() = AllFFBytes.Clone()
             ' SWAP card id bytes
             Dim arCardIDBytes() As Byte = BitConverter.GetBytes(iCardID)
             Array.Copy(arCardIDBytes, arSwap, 4)
@@ -142,7 +142,7 @@ Partial Public Class frmUSBLock
             arToSend(3) = &H9
             iCardID = CType(dgvCards.CurrentRow.Cells("colCardID").Value, UInteger)
             BLCardType = &H47 ' G, BL Card FF FF FF FF FF FF FF FF G F   
-            Dim arSwap = AllFFBytes
+            Dim arSwap As Byte() = AllFFBytes.Clone()
             ' Bytes other than the &H47 marker come from AllFFBytes; this command carries no card
             ' ID or date.
             arSwap(4) = &H47

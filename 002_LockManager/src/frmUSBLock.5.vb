@@ -39,7 +39,7 @@ Partial Public Class frmUSBLock
             Dim byPaket As Byte() = New Byte(64) {}
             byPaket(2) = &H35
             byPaket(3) = 3
-            Dim byMACB As Byte() = AllFFBytes
+            Dim byMACB As Byte() = AllFFBytes.Clone()
             'Pasivni MACB
             byMACB(0) = byteHotelPass(0)
             byMACB(1) = byteHotelPass(1)

@@ -961,7 +961,6 @@ Partial Class frmUSBLock
         Me.btnPrintBLEvents.TabIndex = 140
         Me.btnPrintBLEvents.Text = "Print BL events"
         Me.btnPrintBLEvents.UseVisualStyleBackColor = True
-        Me.btnPrintBLEvents.Visible = False
         '
         'dgvBLEvents
         '

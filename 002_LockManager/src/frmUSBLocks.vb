@@ -364,6 +364,9 @@ Partial Public Class frmUSBLock
                     newRow(column.Index) = dgvBLEvents.Rows(j).Cells(column.Index).Value
                 Next
             Next
+            rpt = New CrystalDecisions.CrystalReports.Engine.ReportDocument
+            rpt.SetDataSource(dsTemp)
+            frmPrint.Show()
         Catch ex As Exception
             MessageBox.Show("Error Converting from DataGridView" & If(ex.InnerException, ex).ToString, "Error Converting from DataGridView", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
@@ -380,7 +383,7 @@ Partial Public Class frmUSBLock
 
             Dim plain As Byte()
 
-            plain = AllFFBytes
+            plain = AllFFBytes.Clone()
             plain(0) = dtNow.Year - 2000
             plain(1) = dtNow.Month
             plain(2) = dtNow.Day
@@ -442,7 +445,7 @@ Partial Public Class frmUSBLock
                     Dim plain As Byte()
                     Dim responseCard As Byte()
 
-                    plain = AllFFBytes
+                    plain = AllFFBytes.Clone()
                     ' Card ID bytes go least significant first on Windows: &H12345678 gives &H78,
                     ' &H56, &H34, &H12.
                     Array.Copy(BitConverter.GetBytes(cardID), plain, 4)
@@ -573,7 +576,7 @@ Partial Public Class frmUSBLock
             Dim USBLockPacket(64) As Byte
             USBLockPacket(2) = &H15
             USBLockPacket(3) = &H5
-            Dim plain As Byte() = AllFFBytes
+            Dim plain As Byte() = AllFFBytes.Clone()
             ' byteHotelPass is assigned only in btnUploadConfig_Click. Until an upload has run it
             ' is Nothing, and this line throws into the Catch.
             plain(0) = byteHotelPass(0) ' actual value hotelpass(0)

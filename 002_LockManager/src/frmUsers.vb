@@ -150,6 +150,7 @@ Public Class frmUsers
         cboSearchCardID.Items.Clear()
         userCount = 0
         For Each oRow As DataRow In tblUsers.Rows
+            ' Insert fills the row before it becomes current; under Mono, Add makes it current empty.
             dgvUsers.Rows.Insert(dgvUsers.Rows.Count, oRow("USERS.REDBR"), oRow("USERS.NAME"), oRow("CARDID"))
             cboSearchUser.Items.Add(oRow("USERS.NAME"))
             cboSearchCardID.Items.Add(oRow("CARDID"))
