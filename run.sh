@@ -27,8 +27,8 @@ runtests() {
         local dir="$ROOT/tests/$t.Tests/bin/Debug/net48"
         (cd "$dir" && rm -f results.xml && timeout 1800 xvfb-run -a -s "-screen 0 1280x1024x24" \
             mono xunit.console.exe "$t.Tests.dll" -noappdomain -parallel none -xml results.xml) || true
-        p=$(grep -o 'passed="[0-9]*"' "$dir/results.xml" 2>/dev/null | head -1 | tr -dc 0-9)
-        f=$(grep -o 'failed="[0-9]*"' "$dir/results.xml" 2>/dev/null | head -1 | tr -dc 0-9)
+        p=$(grep -o 'passed="[0-9]*"' "$dir/results.xml" 2>/dev/null | head -1 | tr -dc 0-9 || true)
+        f=$(grep -o 'failed="[0-9]*"' "$dir/results.xml" 2>/dev/null | head -1 | tr -dc 0-9 || true)
         [ -n "$p" ] || { p=0; f=1; echo "$t.Tests: no results"; }
         passed=$((passed + p)); failed=$((failed + ${f:-0}))
     done

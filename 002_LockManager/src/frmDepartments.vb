@@ -64,7 +64,7 @@ Public Class frmDepartments
         Try
             If Not IsNothing(dgvDepartments.CurrentRow) Then
                 If rowIndex <> 0 Then
-                    dgvDepartments.CurrentCell = dgvDepartments.Item("Name", rowIndex)
+                    dgvDepartments.CurrentCell = dgvDepartments.Item("NAME", rowIndex)
                 End If
             End If
             dgvDepartments.Enabled = True

@@ -33,11 +33,13 @@ Public Class frmMain
     End Sub
 
     ''' <summary>
-    ''' Shows the screen as a dialog; the closed default instance is made anew at the next use.
+    ''' Shows the screen as a dialog. A closed dialog is only hidden, so it is disposed: the default
+    ''' instance is then made anew, with its Load, at the next opening.
     ''' </summary>
     Private Sub subOpen(frm As Form)
         Try
             frm.ShowDialog(Me)
+            frm.Dispose()
         Catch ex As Exception
             MsgBox("Error in " & MethodBase.GetCurrentMethod().Name & ", Exception:  ," & ex.Message)
         End Try
