@@ -45,7 +45,7 @@ Public Class frmDownload
 
             If f.Count > 0 Then
                 For i As Integer = 0 To f.Count - 1
-                    Dim arrFullPath As String() = Split(f(i), "\")
+                    Dim arrFullPath As String() = Split(f(i), IO.Path.DirectorySeparatorChar)
                     f(i) = arrFullPath.Last
                     ' Drops the last four characters, the ".zip" extension, so "SiteA.zip" becomes
                     ' the site name "SiteA" that is shown and used for the matching .accdb file.

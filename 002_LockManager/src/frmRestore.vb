@@ -26,7 +26,7 @@ Public Class frmRestore
                 FullNamesList = Directory.GetFiles(RepositoryBackupFolder, "*.accdb", SearchOption.TopDirectoryOnly)
                 If FullNamesList.Count > 0 Then
                     For i = 0 To FullNamesList.Count - 1
-                        FullNamesList(i) = Split(FullNamesList(i), "\").Last
+                        FullNamesList(i) = Split(FullNamesList(i), Path.DirectorySeparatorChar).Last
                         ' Backups are named as the site name, a space and a 19-character timestamp
                         ' of the form ####.##.## ##.##.##. Files that don't match keep their
                         ' extension, so the pattern check when a site is selected never matches

@@ -26,7 +26,7 @@ Public Class frmUpload
                 Dim i As Integer
 
                 For i = 0 To files.Count - 1
-                    files(i) = Split(files(i), "\").Last
+                    files(i) = Split(files(i), Path.DirectorySeparatorChar).Last
                     ' Drops the six-character ".accdb" extension, e.g. "Site1.accdb" (11
                     ' characters) becomes "Site1", which is the site name shown and reused for the
                     ' archive name.

@@ -1,0 +1,315 @@
+Imports LockManager
+
+''' <summary>
+''' The record screens (locks, access levels, departments, tokens, holidays, users) driven through
+''' their own controls and buttons on a new site; the rows are read back from the site database.
+''' Message boxes are answered Yes by a timer, which keeps their texts.
+''' </summary>
+Public Class RecordScreenTests
+    Implements IDisposable
+
+    Private ReadOnly seen As New List(Of String)
+    Private WithEvents tmrAnswer As New Timer With {.Interval = 50}
+    ' Set by a test: what the timer does with the modal screen it finds open.
+    Private onModal As Action(Of Form)
+
+    Public Sub New()
+        Dim folder = AppDomain.CurrentDomain.BaseDirectory
+        File.Copy(Path.Combine(folder, "Blank Database", "AccessLock.accdb"), Path.Combine(folder, "Database", "RecordScreenTests.accdb"), True)
+        g_SiteName = "RecordScreenTests"
+        ConnectionStringAccess(g_SiteName)
+        Global.LockManager.My.MyApplication.subLoadTexts()
+        intOperator = 1
+        Edit = False
+        AddNew = False
+        strUsersFilter = ""
+        tmrAnswer.Start()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        tmrAnswer.Stop()
+        For Each f In Application.OpenForms.Cast(Of Form).ToList
+            f.Close()
+        Next
+    End Sub
+
+    Private Sub tmrAnswer_Tick(sender As Object, e As EventArgs) Handles tmrAnswer.Tick
+        For Each f In Application.OpenForms.Cast(Of Form).ToList
+            If f.GetType.Name = "MessageBoxForm" Then
+                seen.Add(CStr(f.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)))
+                f.DialogResult = DialogResult.Yes
+            ElseIf f.Modal AndAlso onModal IsNot Nothing Then
+                Dim a = onModal
+                onModal = Nothing
+                a(f)
+            End If
+        Next
+    End Sub
+
+    Private Shared Sub Press(ByVal frm As Form, ByVal btn As Button)
+        If Not frm.Visible Then frm.Show()
+        Application.DoEvents()
+        btn.PerformClick()
+        Application.DoEvents()
+    End Sub
+
+    Private Shared Function Rows(ByVal sql As String) As DataRowCollection
+        cmd.CommandText = sql
+        FillTable("TEMP")
+        Return tblTEMP.Rows
+    End Function
+
+    Private Sub NoErrorSeen()
+        Assert.DoesNotContain(seen, Function(s) s.StartsWith("Error in"))
+    End Sub
+
+    Private Shared Function Box(ByVal panel As Control, ByVal tag As Integer) As CheckBox
+        Return panel.Controls.OfType(Of CheckBox).First(Function(c) CInt(c.Tag) = tag)
+    End Function
+
+    <Fact>
+    Public Sub LockEditedWithDaysHoursEventsAutoOpenAndCredit()
+        Dim f As New frmLocks
+        f.Show()
+        Application.DoEvents()
+        f.dgvLocks.CurrentCell = f.dgvLocks(1, 1)
+        Press(f, f.btnEdit)
+        ' Under Mono the first combo edit made the form's BindingContext and moved the lock list.
+        f.dgvAutoOpen.CurrentCell = f.dgvAutoOpen("colAction", 0)
+        f.dgvAutoOpen.BeginEdit(True)
+        f.dgvAutoOpen.EndEdit()
+        Assert.Equal("2", f.dgvLocks.CurrentRow.Cells("LockID").Value.ToString)
+
+        f.txtLockName.Text = "Front door"
+        f.cbSunday.Checked = False
+        Box(f.flpHours, 0).Checked = False
+        f.cbRelayActivated.Checked = True
+        f.cbCredit.Checked = True
+        f.txtCreditReduce.Text = "5"
+        f.dgvAutoOpen("colTime", 0).Value = "08:30"
+        f.dgvAutoOpen("colAction", 0).Value = dicAutomaticActions(170)
+        f.dgvAutoOpen("colM", 0).Value = True
+        Press(f, f.btnSave)
+
+        Dim r = Rows("SELECT * FROM LOCKS WHERE LOCKID = 2")(0)
+        Assert.Equal("Front door", r("NAME").ToString)
+        Assert.Equal("08:30", r("task1time").ToString)
+        Assert.Equal(170, CInt(r("task1Action")))
+        Assert.Equal(1, CInt(r("task1WD")))
+        Assert.Equal(127 - (1 << CInt(f.cbSunday.Tag)), CInt(r("workdays")))
+        Assert.Equal(16777214, CInt(r("workhours")))
+        Assert.Equal(CInt(f.cbRelayActivated.Tag), CInt(r("events")))
+        Assert.Equal(5, CInt(r("CreditReduce")))
+        ' The saved lock stays selected and the edit is logged.
+        Assert.Equal(1, f.dgvLocks.CurrentRow.Index)
+        Assert.Equal(1, Rows("SELECT * FROM PROGRAMLOG WHERE ACTION = 4 AND LOCK = 2").Count)
+        NoErrorSeen()
+
+        f.dgvLocks.CurrentCell = f.dgvLocks(1, 2)
+        Press(f, f.btnEdit)
+        f.txtLockName.Text = "Front door"
+        Press(f, f.btnSave)
+        Assert.Equal(Global.LockManager.My.Resources.msgLockExists, seen.Last)
+        f.txtLockName.Text = ""
+        Press(f, f.btnSave)
+        Assert.Equal(Global.LockManager.My.Resources.msgEnterLockName, seen.Last)
+        Assert.Equal("Lock 3", Rows("SELECT * FROM LOCKS WHERE LOCKID = 3")(0)("NAME").ToString)
+    End Sub
+
+    <Fact>
+    Public Sub AccessLevelAddedEditedDeleted()
+        Dim f As New frmAccessLevels
+        Press(f, f.btnAdd)
+        f.txtAL.Text = "Staff"
+        f.dgvLocks.Rows(1).Cells("colSelect").Value = True
+        f.dgvLocks.Rows(2).Cells("colSelect").Value = True
+        Press(f, f.btnCheckHours)
+        Press(f, f.btnCheckDays)
+        Box(f.gbHours, 0).Checked = False
+        Press(f, f.btnAdd)
+        Dim r = Rows("SELECT * FROM ACCESSLEVELS WHERE REDBR = 3")(0)
+        Assert.Equal("Staff", r("NAME").ToString)
+        Assert.Equal("2,3,", r("LOCKS").ToString)
+        Assert.Equal(16777214, CInt(r("HOURS")))
+
+        f.dgvAL.CurrentCell = f.dgvAL("colAL", 2)
+        Press(f, f.btnEdit)
+        f.txtAL.Text = "Staff A"
+        Press(f, f.btnAdd)
+        Assert.Equal("Staff A", Rows("SELECT * FROM ACCESSLEVELS WHERE REDBR = 3")(0)("NAME").ToString)
+
+        Press(f, f.btnAdd)
+        Press(f, f.btnAdd)
+        Assert.Equal(Global.LockManager.My.Resources.msgEnterAccessLevelName, seen.Last)
+        Press(f, f.btnExit)
+        f.dgvAL.CurrentCell = f.dgvAL("colAL", 0)
+        Press(f, f.btnEdit)
+        Assert.Equal(Global.LockManager.My.Resources.msgDeleteDefaultAL, seen.Last)
+
+        f.dgvAL.CurrentCell = f.dgvAL("colAL", 2)
+        Press(f, f.btnDel)
+        Assert.Equal(0, Rows("SELECT * FROM ACCESSLEVELS WHERE REDBR = 3").Count)
+        NoErrorSeen()
+    End Sub
+
+    <Fact>
+    Public Sub DepartmentsAddedEditedDeleted()
+        Dim f As New frmDepartments
+        For Each name In {"Sales", "Kitchen"}
+            Press(f, f.btnAdd)
+            f.txtDepartmentName.Text = name
+            Press(f, f.btnAdd)
+        Next
+        ' Editing a row other than the first ends the edit on its own row.
+        f.dgvDepartments.CurrentCell = f.dgvDepartments("NAME", 1)
+        Press(f, f.btnEdit)
+        f.txtDepartmentName.Text = "Kitchen B"
+        Press(f, f.btnAdd)
+        Assert.Equal("Kitchen B", Rows("SELECT * FROM DEPARTMENTS WHERE REDBR = 2")(0)("NAME").ToString)
+        Assert.False(Edit)
+        Assert.True(f.dgvDepartments.Enabled)
+        NoErrorSeen()
+
+        Press(f, f.btnAdd)
+        f.txtDepartmentName.Text = "Sales"
+        Press(f, f.btnAdd)
+        Assert.Equal(Global.LockManager.My.Resources.msgDepartmentExist, seen.Last)
+        Press(f, f.btnExit)
+
+        f.dgvDepartments.CurrentCell = f.dgvDepartments("NAME", 1)
+        Press(f, f.btnDel)
+        Assert.Equal(1, Rows("SELECT * FROM DEPARTMENTS").Count)
+    End Sub
+
+    <Fact>
+    Public Sub TokensAddedEditedDeleted()
+        Dim f As New frmTokens
+        For Each name In {"Sticker", "Fob2"}
+            Press(f, f.btnAdd)
+            f.txtTokenName.Text = name
+            Press(f, f.btnAdd)
+        Next
+        f.dgvTokens.CurrentCell = f.dgvTokens("colName", 1)
+        Press(f, f.btnEdit)
+        f.txtTokenName.Text = "Keyfob XL"
+        Press(f, f.btnAdd)
+        f.dgvTokens.CurrentCell = f.dgvTokens("colName", 3)
+        Press(f, f.btnDel)
+        Dim names = Rows("SELECT * FROM TOKENS ORDER BY ID").Cast(Of DataRow).Select(Function(r) r("TokenName").ToString)
+        Assert.Equal({"Card", "Keyfob XL", "Wristband", "Fob2"}, names)
+
+        f.dgvTokens.CurrentCell = f.dgvTokens("colName", 0)
+        Press(f, f.btnDel)
+        Assert.Equal(Global.LockManager.My.Resources.msgDefaultToken, seen.Last)
+        Press(f, f.btnAdd)
+        Press(f, f.btnAdd)
+        Assert.Equal(Global.LockManager.My.Resources.msgEnterTokenName, seen.Last)
+        NoErrorSeen()
+    End Sub
+
+    <Fact>
+    Public Sub HolidayTableEditedThenTemplateApplied()
+        Dim f As New frmHolidays
+        f.Show()
+        Application.DoEvents()
+        f.dgvHolidays.CurrentCell = f.dgvHolidays(1, 0)
+        f.dgvHolidays.BeginEdit(True)
+        f.dgvHolidays.EditingControl.Text = "New Year"
+        f.dgvHolidays.EndEdit()
+        ' A From after To moves To to From.
+        f.dgvHolidays(3, 1).Value = #4/1/2017#
+        f.dgvHolidays.CurrentCell = f.dgvHolidays(1, 1)
+        f.dgvHolidays.BeginEdit(True)
+        f.dgvHolidays.EndEdit()
+        Assert.Equal("New Year", Rows("SELECT * FROM HOLIDAYS WHERE HolidayID = 1")(0)("HolidayName").ToString)
+        Assert.Equal(#4/1/2017#, CDate(Rows("SELECT * FROM HOLIDAYS WHERE HolidayID = 2")(0)("DateTo")))
+
+        Press(f, f.btnApply)
+        Assert.Equal("No template selected", seen.Last)
+        f.Close()
+        ' The main window shows the screen as a dialog; the template is applied and saved there.
+        Dim g As New frmHolidays
+        onModal = Sub(x)
+                      g.cbHolidayTemplate.SelectedItem = "France"
+                      g.btnApply.PerformClick()
+                      g.btnSaveExit.PerformClick()
+                  End Sub
+        g.ShowDialog()
+        Dim all = Rows("SELECT * FROM HOLIDAYS ORDER BY HolidayID")
+        Assert.Equal(24, all.Count)
+        Assert.Equal("Jour de l'an", all(0)("HolidayName").ToString)
+        Assert.True(CBool(all(0)("Enabled")))
+        Assert.False(CBool(all(12)("Enabled")))
+        NoErrorSeen()
+    End Sub
+
+    <Fact>
+    Public Sub UsersAddedSearchedFilteredEditedDeleted()
+        For Each d In {"Sales", "Kitchen"}
+            cmd.Parameters.Clear()
+            cmd.Parameters.AddWithValue("?", d)
+            cmd.CommandText = "INSERT INTO DEPARTMENTS (REDBR, NAME) VALUES (" & If(d = "Sales", 1, 2) & ", ?)"
+            ExecuteQuery()
+            cmd.Parameters.Clear()
+        Next
+        Dim f As New frmUsers
+        Press(f, f.btnAdd)
+        f.txtName.Text = "Anna"
+        f.cboDepartment.SelectedValue = 2
+        Press(f, f.btnAdd)
+
+        Press(f, f.btnAdd)
+        f.txtName.Text = "Boris"
+        f.cboDepartment.SelectedIndex = -1
+        Press(f, f.btnAdd)
+        Assert.Equal(Global.LockManager.My.Resources.msgDepartmentInvalid, seen.Last)
+        f.cboDepartment.SelectedValue = 1
+        ' What the picture button does with the chosen file.
+        f.GetType.GetMethod("subInsertImageToUser", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {New Bitmap(400, 300)})
+        Assert.Equal(New Size(124, 93), f.PicFoto.Image.Size)
+        Press(f, f.btnAdd)
+        Assert.Equal(2, Rows("SELECT * FROM USERS WHERE ACTIVE <> 0").Count)
+        Assert.EndsWith("(2)", f.gbUsersList.Text)
+
+        f.cboSearchUser.SelectedItem = "Boris"
+        Assert.Equal("Boris", f.dgvUsers.CurrentRow.Cells("colName").Value.ToString)
+        f.tsmiCopyImage.PerformClick()
+
+        f.cboSearchUser.SelectedItem = "Anna"
+        Press(f, f.btnEdit)
+        f.txtTel.Text = "555"
+        Press(f, f.btnAdd)
+        Assert.Equal("555", Rows("SELECT * FROM USERS WHERE NAME = 'Anna'")(0)("TEL").ToString)
+
+        onModal = Sub(filter)
+                      CType(filter, frmUsersFilter).cboDepartment.SelectedValue = 2
+                      CType(filter, frmUsersFilter).btnApplyFilter.PerformClick()
+                  End Sub
+        Press(f, f.btnFilter)
+        Assert.Equal(1, f.dgvUsers.Rows.Count)
+        Press(f, f.btnReset)
+        Assert.Equal(2, f.dgvUsers.Rows.Count)
+
+        f.cboSearchUser.SelectedItem = "Boris"
+        Press(f, f.btnDelete)
+        Assert.Equal(0, CInt(Rows("SELECT * FROM USERS WHERE NAME = 'Boris'")(0)("ACTIVE")))
+        Assert.Equal(1, f.dgvUsers.Rows.Count)
+        NoErrorSeen()
+    End Sub
+
+    <Fact>
+    Public Sub UsersScreenOpenedTwiceFromTheMainWindowCountsOnce()
+        Dim m As New frmMain
+        m.Show()
+        Dim captions As New List(Of String)
+        For i = 1 To 2
+            onModal = Sub(u)
+                          captions.Add(CType(u, frmUsers).gbUsersList.Text)
+                          CType(u, frmUsers).btnExit.PerformClick()
+                      End Sub
+            m.tsbUsers.PerformButtonClick()
+        Next
+        Assert.Equal(captions(0), captions(1))
+        Assert.EndsWith("(0)", captions(1))
+    End Sub
+End Class
