@@ -71,6 +71,8 @@ Public Class frmCardPrint
     Private Sub tscomboPrinters_SelectedIndexChanged(sender As Object, e As System.EventArgs) _
         Handles tscomboPrinters.SelectedIndexChanged
         PrintDocument1.PrinterSettings.PrinterName = tscomboPrinters.Text
+        gstrDefaultCardPrinter = tscomboPrinters.Text
+        subSaveSettings()
         subSetPrinterProperties()
         If (dtDesign Is Nothing) Then Exit Sub
         PrintPreviewControl1.InvalidatePreview()
@@ -90,7 +92,8 @@ Public Class frmCardPrint
 
     Private Sub tsbuttonPrint_Click(sender As System.Object, e As System.EventArgs) Handles tsbuttonPrint.Click
         Try
-            If MsgBox("Print?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then PrintPreviewControl1.Document.Print()
+            ' Mono's preview control keeps its preview controller on the document: print with a standard one, then give the preview its own back.
+            If MsgBox("Print?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then PrintDocument1.PrintController = New StandardPrintController : PrintPreviewControl1.Document.Print() : PrintPreviewControl1.Document = PrintDocument1
         Catch ex As Exception
             MsgBox("Error in Print " & vbNewLine & ex.Message)
         End Try

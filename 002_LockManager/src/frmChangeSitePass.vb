@@ -50,6 +50,7 @@ Public Class frmChangeSitePass
                     ' values are written before the application reloads its settings on startup.
                     gaccdaSistem.Update(tblSistem)
                     System.Windows.Forms.Application.Restart()
+                    End
                 Else
                     MsgBox(My.Resources.Resources.msgWrongPass)
                 End If
@@ -78,6 +79,7 @@ Public Class frmChangeSitePass
             MsgBox(My.Resources.Resources.msgPassReverted)
             gaccdaSistem.Update(tblSistem)
             System.Windows.Forms.Application.Restart()
+            End
 
         Else
             MsgBox(My.Resources.Resources.msgWrongPass)

@@ -29,5 +29,6 @@ Public Class frmFirmwareWarning
             Case 104
                 My.Settings.ShowFWWarning_104 = CheckBoxShowWarning.Checked
         End Select
+        subSaveSettings()
     End Sub
 End Class

@@ -131,7 +131,7 @@ Public Class frmLogin
 
     Private Sub cboSite_SelectedValueChanged(sender As Object, e As EventArgs) Handles cboSite.SelectedValueChanged
         My.Settings.LastSiteOpen = cboSite.Text
-
+        subSaveSettings()
     End Sub
 
     Private Sub frmLogin_HelpButtonClicked(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles Me.HelpButtonClicked

@@ -39,9 +39,9 @@ Public Class RecordScreenTests
                 seen.Add(CStr(f.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)))
                 f.DialogResult = DialogResult.Yes
             ElseIf f.Modal AndAlso onModal IsNot Nothing Then
-                Dim a = onModal
+                ' Run after the tick, so that the timer goes on answering message boxes meanwhile.
+                f.BeginInvoke(onModal, f)
                 onModal = Nothing
-                a(f)
             End If
         Next
     End Sub
