@@ -92,8 +92,8 @@ Public Class frmCardPrint
 
     Private Sub tsbuttonPrint_Click(sender As System.Object, e As System.EventArgs) Handles tsbuttonPrint.Click
         Try
-            ' Mono's preview control keeps its preview controller on the document: print with a standard one, then give the preview its own back.
-            If MsgBox("Print?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then PrintDocument1.PrintController = New StandardPrintController : PrintPreviewControl1.Document.Print() : PrintPreviewControl1.Document = PrintDocument1
+            ' Mono's preview control leaves its preview controller on the document (and puts it back at the next preview).
+            If MsgBox("Print?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then PrintDocument1.PrintController = New StandardPrintController : PrintPreviewControl1.Document.Print()
         Catch ex As Exception
             MsgBox("Error in Print " & vbNewLine & ex.Message)
         End Try

@@ -12,7 +12,7 @@ Public Class frmSheetSelect
         ComboSheets.DataSource = New BindingSource(sheets, Nothing)
         ComboSheets.DisplayMember = "TABLE_NAME"
 
-        ComboSheets.SelectedItem = 0
+        ComboSheets.SelectedIndex = 0
 
     End Sub
 End Class

@@ -130,7 +130,7 @@ Namespace Global.System.Data.OleDb
             sql = Regex.Replace(sql, "(\w+)\s+AUTOINCREMENT\s+PRIMARY\s+KEY", "$1 INTEGER PRIMARY KEY AUTOINCREMENT", RegexOptions.IgnoreCase)
             sql = Regex.Replace(sql, "\bYESNO\b", "BIT DEFAULT 0", RegexOptions.IgnoreCase)
             sql = Regex.Replace(sql, "\bBYTE\b", "TINYINT", RegexOptions.IgnoreCase)
-            sql = Regex.Replace(sql, "\btext\s*(\(\d+\))?", "TEXT$1 COLLATE NOCASE", RegexOptions.IgnoreCase)
+            sql = Regex.Replace(sql, "\btext\b(\s*\(\d+\))?", "TEXT$1 COLLATE NOCASE", RegexOptions.IgnoreCase)
             Dim alter = Regex.Match(sql, "^\s*ALTER\s+TABLE\s+\[?(\w+)\]?\s+(ADD|ALTER)\s+(?:COLUMN\s+)?(.*)$", RegexOptions.IgnoreCase Or RegexOptions.Singleline)
             If Not alter.Success Then Return sql
             Dim table = alter.Groups(1).Value

@@ -52,14 +52,18 @@ Public Class AccessDatabaseTests
 
     <Fact>
     Public Sub MaxIdTablesAndFieldsAndTheOptionsAdapter()
-        cmd.CommandText = "select max(REDBR) from DEPARTMENTS"
+        ' An empty table gives 1; the blank site holds department 1, Default.
+        cmd.CommandText = "select max(REDBR) from USERS"
         GetMaxID()
         Assert.Equal(1, intMaxID)
+        cmd.CommandText = "select max(REDBR) from DEPARTMENTS"
+        GetMaxID()
+        Assert.Equal(2, intMaxID)
         cmd.CommandText = "INSERT INTO DEPARTMENTS (REDBR,NAME) VALUES (" & intMaxID & ",'O''Neil')"
         ExecuteQuery()
         cmd.CommandText = "select max(REDBR) from DEPARTMENTS"
         GetMaxID()
-        Assert.Equal(2, intMaxID)
+        Assert.Equal(3, intMaxID)
 
         Assert.True(CheckIfTableExist("TOKENS"))
         Assert.False(CheckIfTableExist("SHIFTS"))
@@ -139,7 +143,7 @@ Public Class AccessDatabaseTests
     End Sub
 
     ''' <summary>The smallest .xlsx: one sheet of inline strings.</summary>
-    Private Shared Sub WriteXlsx(ByVal file As String, ByVal sheet As String, ByVal rows()() As String)
+    Friend Shared Sub WriteXlsx(ByVal file As String, ByVal sheet As String, ByVal rows()() As String)
         Dim ns = "http://schemas.openxmlformats.org/"
         Dim data = String.Concat(rows.Select(Function(r, i) $"<row r=""{i + 1}"">" &
             String.Concat(r.Select(Function(v, j) $"<c r=""{ChrW(65 + j)}{i + 1}"" t=""inlineStr""><is><t>{v}</t></is></c>")) & "</row>"))

@@ -17,10 +17,6 @@ Public Class MainWindowTests
         File.Copy(Path.Combine(folder, "Blank Database", "AccessLock.accdb"), Path.Combine(folder, "Database", "MainWindowTests.accdb"), True)
         g_SiteName = "MainWindowTests"
         ConnectionStringAccess(g_SiteName)
-        cmd.CommandText = "INSERT INTO DEPARTMENTS (REDBR, NAME) VALUES (1, 'Staff')"
-        con.Open()
-        cmd.ExecuteNonQuery()
-        con.Close()
         ReadOEM()
         SyncOptions.Folder = folder
         Global.LockManager.My.MyApplication.subLoadTexts()

@@ -161,11 +161,11 @@ Public Class RecordScreenTests
             Press(f, f.btnAdd)
         Next
         ' Editing a row other than the first ends the edit on its own row.
-        f.dgvDepartments.CurrentCell = f.dgvDepartments("NAME", 1)
+        f.dgvDepartments.CurrentCell = f.dgvDepartments("NAME", 2)
         Press(f, f.btnEdit)
         f.txtDepartmentName.Text = "Kitchen B"
         Press(f, f.btnAdd)
-        Assert.Equal("Kitchen B", Rows("SELECT * FROM DEPARTMENTS WHERE REDBR = 2")(0)("NAME").ToString)
+        Assert.Equal("Kitchen B", Rows("SELECT * FROM DEPARTMENTS WHERE REDBR = 3")(0)("NAME").ToString)
         Assert.False(Edit)
         Assert.True(f.dgvDepartments.Enabled)
         NoErrorSeen()
@@ -176,9 +176,9 @@ Public Class RecordScreenTests
         Assert.Equal(Global.LockManager.My.Resources.msgDepartmentExist, seen.Last)
         Press(f, f.btnExit)
 
-        f.dgvDepartments.CurrentCell = f.dgvDepartments("NAME", 1)
+        f.dgvDepartments.CurrentCell = f.dgvDepartments("NAME", 2)
         Press(f, f.btnDel)
-        Assert.Equal(1, Rows("SELECT * FROM DEPARTMENTS").Count)
+        Assert.Equal(2, Rows("SELECT * FROM DEPARTMENTS").Count)
     End Sub
 
     <Fact>
@@ -248,7 +248,7 @@ Public Class RecordScreenTests
         For Each d In {"Sales", "Kitchen"}
             cmd.Parameters.Clear()
             cmd.Parameters.AddWithValue("?", d)
-            cmd.CommandText = "INSERT INTO DEPARTMENTS (REDBR, NAME) VALUES (" & If(d = "Sales", 1, 2) & ", ?)"
+            cmd.CommandText = If(d = "Sales", "UPDATE DEPARTMENTS SET NAME = ? WHERE REDBR = 1", "INSERT INTO DEPARTMENTS (REDBR, NAME) VALUES (2, ?)")
             ExecuteQuery()
             cmd.Parameters.Clear()
         Next

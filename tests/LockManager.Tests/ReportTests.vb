@@ -15,7 +15,7 @@ Public Class ReportTests
         FillTable("OPERATORS")
         cmd.CommandText = "SELECT * FROM CARDTYPE"
         FillTable("CARDTYPE")
-        Exec("INSERT INTO DEPARTMENTS (REDBR, NAME) VALUES (?, ?)", 1, "Sales")
+        Exec("UPDATE DEPARTMENTS SET NAME = ? WHERE REDBR = ?", "Sales", 1)
         Exec("INSERT INTO USERS (REDBR, NAME, DEPARTMENT, ACTIVE) VALUES (?, ?, ?, ?)", 1, "Anna", 1, True)
         Exec("INSERT INTO USERS (REDBR, NAME, DEPARTMENT, ACTIVE) VALUES (?, ?, ?, ?)", 2, "Boris", 1, False)
         reports = New frmReports

@@ -131,6 +131,17 @@ Public Class USBLockTests
     End Sub
 
     <Fact>
+    Public Sub PrintBlacklistEventsShowsTheLocksBlacklist()
+        InitLock3()
+        BlacklistTab()
+        Press(frm.btnAddBL)
+        BlacklistOnLock()
+        Press(frm.btnPrintBLEvents)
+        Assert.True(Application.OpenForms.OfType(Of frmPrint).Any)
+        Assert.Equal("4660", rpt.DataSource.Tables(0).Rows(0)("colCard_ID").ToString)
+    End Sub
+
+    <Fact>
     Public Sub UploadBlacklistSendsTheBlacklistedCards()
         Exec("UPDATE CARD SET blacklisted = ?, blacklistedUntil = ?", True, Now.AddDays(5))
         Open()

@@ -76,6 +76,8 @@ CREATE TABLE TOKENS (ID INTEGER PRIMARY KEY AUTOINCREMENT, TokenName TEXT COLLAT
 INSERT INTO TOKENS (TokenName, Color) VALUES ('Card', '-1'), ('Keyfob', '-1'), ('Wristband', '-1');
 
 CREATE TABLE DEPARTMENTS (REDBR INT PRIMARY KEY, NAME TEXT COLLATE NOCASE);
+-- frmUsers' Add selects the department named Default.
+INSERT INTO DEPARTMENTS VALUES (1, 'Default');
 
 -- LOCKS is a comma separated list of lock IDs; HOURS and DAYS are bit masks (hour n, day n).
 -- Level 1 opens every lock and level 2 none (the user card's lock bitmap).
