@@ -235,6 +235,7 @@ Public Class RecordScreenTests
                       g.btnSaveExit.PerformClick()
                   End Sub
         g.ShowDialog()
+        g.Dispose()
         Dim all = Rows("SELECT * FROM HOLIDAYS ORDER BY HolidayID")
         Assert.Equal(24, all.Count)
         Assert.Equal("Jour de l'an", all(0)("HolidayName").ToString)
