@@ -107,6 +107,15 @@ Public Class CardJobTests
         Assert.Equal(85, CardType(BitConverter.ToUInt32(UID, 0)))
     End Sub
 
+    ''' <summary>The card's blacklisted flag in the site database.</summary>
+    Private Shared Function Blacklisted(ByVal cardID As UInteger) As Boolean
+        cmd.CommandText = "select blacklisted from card where cardID = ?"
+        cmd.Parameters.AddWithValue("?", cardID)
+        FillTable("TEMP")
+        cmd.Parameters.Clear()
+        Return CBool(tblTEMP.Rows(0)(0))
+    End Function
+
     <Fact>
     Public Sub UserCardIssuedThenReplaced()
         Dim f As New frmUsers
@@ -120,7 +129,7 @@ Public Class CardJobTests
         Dim second = BitConverter.ToUInt32(UID, 0)
         Assert.Equal(second.ToString, f.txtCardID.Text)
         Assert.Equal(first, BitConverter.ToUInt32(DesktopReadersDispatcher.ReadMifareClassicBlock(&H60, 13, g_byteCardSector, 2).BlockData, 0))
-        Assert.True(CheckIfBlacklisted(first))
+        Assert.True(Blacklisted(first))
     End Sub
 
     <Fact>
@@ -150,7 +159,7 @@ Public Class CardJobTests
         Dim data = Block(g_byteCardSector, 0, HEP)
         Assert.Equal(305419896UI, BitConverter.ToUInt32(data, 0))
         Assert.Equal(69, data(4))
-        Assert.True(CheckIfBlacklisted(305419896UI))
+        Assert.True(Blacklisted(305419896UI))
         Assert.Equal(69, CardType(BitConverter.ToUInt32(UID, 0)))
     End Sub
 
