@@ -462,15 +462,15 @@ Partial Public Class frmMainID
         If MsgBox("Delete " & tsLabelControlName.Text & "?", MsgBoxStyle.YesNo) = MsgBoxResult.No Then Exit Sub
         Try
             Select Case SelectedControlType
-                Case Is = ControlType.cttextfield
+                Case Is = ControlTypes.DataLabel
                     Me.SelectedDataLabel.Dispose()
-                Case Is = ControlType.cttextdate
+                Case Is = ControlTypes.DateTimeLabel
                     Me.SelectedDateTimeLabel.Dispose()
-                Case Is = ControlType.ctpictureuser
+                Case Is = ControlTypes.DataPictureBox
                     Me.SelectedDataPictureBox.Dispose()
-                Case Is = ControlType.ctfreelabel
+                Case Is = ControlTypes.TextLabel
                     Me.SelectedTextLabel.Dispose()
-                Case Is = ControlType.ctfreeimage
+                Case Is = ControlTypes.FreePictureBox
                     Me.SelectedFreePictureBox.Dispose()
             End Select
             subClearItemPropertiesDisplay()
@@ -482,15 +482,15 @@ Partial Public Class frmMainID
 
     Private Sub tsbuttonBringToFront_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsbuttonBringToFront.Click
         Select Case SelectedControlType
-            Case Is = ControlType.cttextfield
+            Case Is = ControlTypes.DataLabel
                 Me.SelectedDataLabel.BringToFront()
-            Case Is = ControlType.cttextdate
+            Case Is = ControlTypes.DateTimeLabel
                 Me.SelectedDateTimeLabel.BringToFront()
-            Case Is = ControlType.ctpictureuser
+            Case Is = ControlTypes.DataPictureBox
                 Me.SelectedDataPictureBox.BringToFront()
-            Case Is = ControlType.ctfreelabel
+            Case Is = ControlTypes.TextLabel
                 Me.SelectedTextLabel.BringToFront()
-            Case Is = ControlType.ctfreeimage
+            Case Is = ControlTypes.FreePictureBox
                 Me.SelectedFreePictureBox.BringToFront()
         End Select
 
@@ -498,15 +498,15 @@ Partial Public Class frmMainID
 
     Private Sub tsButtonSendToBack_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsButtonSendToBack.Click
         Select Case SelectedControlType
-            Case Is = ControlType.cttextfield
+            Case Is = ControlTypes.DataLabel
                 Me.SelectedDataLabel.SendToBack()
-            Case Is = ControlType.cttextdate
+            Case Is = ControlTypes.DateTimeLabel
                 Me.SelectedDateTimeLabel.SendToBack()
-            Case Is = ControlType.ctpictureuser
+            Case Is = ControlTypes.DataPictureBox
                 Me.SelectedDataPictureBox.SendToBack()
-            Case Is = ControlType.ctfreelabel
+            Case Is = ControlTypes.TextLabel
                 Me.SelectedTextLabel.SendToBack()
-            Case Is = ControlType.ctfreeimage
+            Case Is = ControlTypes.FreePictureBox
                 Me.SelectedFreePictureBox.SendToBack()
         End Select
 
@@ -629,11 +629,11 @@ Partial Public Class frmMainID
             tsbuttonAlignRight.Checked = False
 
             Select Case SelectedControlType
-                Case Is = ControlType.cttextfield
+                Case Is = ControlTypes.DataLabel
                     SelectedDataLabel.TextAlign = ContentAlignment.TopLeft
-                Case Is = ControlType.cttextdate
+                Case Is = ControlTypes.DateTimeLabel
                     SelectedDateTimeLabel.TextAlign = ContentAlignment.TopLeft
-                Case Is = ControlType.ctfreelabel
+                Case Is = ControlTypes.TextLabel
                     SelectedTextLabel.TextAlign = ContentAlignment.TopLeft
             End Select
 
@@ -649,11 +649,11 @@ Partial Public Class frmMainID
             tsbuttonAlignRight.Checked = False
 
             Select Case SelectedControlType
-                Case Is = ControlType.cttextfield
+                Case Is = ControlTypes.DataLabel
                     Me.SelectedDataLabel.TextAlign = ContentAlignment.TopCenter
-                Case Is = ControlType.cttextdate
+                Case Is = ControlTypes.DateTimeLabel
                     Me.SelectedDateTimeLabel.TextAlign = ContentAlignment.TopCenter
-                Case Is = ControlType.ctfreelabel
+                Case Is = ControlTypes.TextLabel
                     Me.SelectedTextLabel.TextAlign = ContentAlignment.TopCenter
             End Select
         Catch ex As Exception
@@ -668,11 +668,11 @@ Partial Public Class frmMainID
             tsbuttonAlignCenter.Checked = False
 
             Select Case SelectedControlType
-                Case Is = ControlType.cttextfield
+                Case Is = ControlTypes.DataLabel
                     Me.SelectedDataLabel.TextAlign = ContentAlignment.TopRight
-                Case Is = ControlType.cttextdate
+                Case Is = ControlTypes.DateTimeLabel
                     Me.SelectedDateTimeLabel.TextAlign = ContentAlignment.TopRight
-                Case Is = ControlType.ctfreelabel
+                Case Is = ControlTypes.TextLabel
                     Me.SelectedTextLabel.TextAlign = ContentAlignment.TopRight
             End Select
         Catch ex As Exception
@@ -683,11 +683,11 @@ Partial Public Class frmMainID
     Private Sub tsButtonFontColor_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsButtonFontColor.Click
         Try
             Select Case SelectedControlType
-                Case Is = ControlType.cttextfield
+                Case Is = ControlTypes.DataLabel
                     dialogFontColor.Color = SelectedDataLabel.ForeColor
-                Case Is = ControlType.cttextdate
+                Case Is = ControlTypes.DateTimeLabel
                     dialogFontColor.Color = SelectedDateTimeLabel.ForeColor
-                Case Is = ControlType.ctfreelabel
+                Case Is = ControlTypes.TextLabel
                     dialogFontColor.Color = SelectedTextLabel.ForeColor
             End Select
 
@@ -695,11 +695,11 @@ Partial Public Class frmMainID
                 Me.tsButtonFontColor.ForeColor = dialogFontColor.Color
 
                 Select Case SelectedControlType
-                    Case Is = ControlType.cttextfield
+                    Case Is = ControlTypes.DataLabel
                         SelectedDataLabel.ForeColor = dialogFontColor.Color
-                    Case Is = ControlType.cttextdate
+                    Case Is = ControlTypes.DateTimeLabel
                         SelectedDateTimeLabel.ForeColor = dialogFontColor.Color
-                    Case Is = ControlType.ctfreelabel
+                    Case Is = ControlTypes.TextLabel
                         SelectedTextLabel.ForeColor = dialogFontColor.Color
                 End Select
             End If
@@ -712,9 +712,9 @@ Partial Public Class frmMainID
 
         Try
             Select Case SelectedControlType
-                Case Is = ControlType.cttextfield
+                Case Is = ControlTypes.DataLabel
                     SelectedDataLabel.Text = tstextLabelText.Text
-                Case Is = ControlType.ctfreelabel
+                Case Is = ControlTypes.TextLabel
                     SelectedTextLabel.Text = tstextLabelText.Text
             End Select
         Catch ex As Exception

@@ -45,7 +45,7 @@ Partial Public Class frmMainID
 
             For Each dR As DataRow In dtD.Select("Name <> '*'", "Zorder ASC")
                 Select Case CInt(dR("Tip"))
-                    Case pOblik.DataLabel
+                    Case ControlTypes.DataLabel
                         Dim DataLabel1 As New DataLabel With {.Name = dR("Name").ToString, .AutoSize = False, .BorderStyle = BorderStyle.None, .Left = CInt(dR("Left")), .Top = CInt(dR("Top")), .Width = CInt(dR("Width")), .Height = CInt(dR("Height"))}
                         DataLabel1.DisplayText = dR("DisplayText").ToString
                         DataLabel1.DataItem = dR("DataItem").ToString
@@ -72,7 +72,7 @@ Partial Public Class frmMainID
                         AddHandler DataLabel1.MouseLeave, AddressOf DataLabel_MouseLeave
 
 
-                    Case pOblik.DateTimeLabel
+                    Case ControlTypes.DateTimeLabel
                         Dim DateTimeLabel1 As New DateTimeLabel With {.Name = dR("Name").ToString, .AutoSize = False, .BorderStyle = BorderStyle.None, .Left = CInt(dR("Left")), .Top = CInt(dR("Top")), .Width = CInt(dR("Width")), .Height = CInt(dR("Height"))}
                         DateTimeLabel1.DisplayText = dR("DisplayText").ToString
                         DateTimeLabel1.DataItem = dR("DataItem").ToString
@@ -115,7 +115,7 @@ Partial Public Class frmMainID
                         AddHandler DateTimeLabel1.MouseEnter, AddressOf DateTimeLabel_MouseEnter
                         AddHandler DateTimeLabel1.MouseLeave, AddressOf DateTimeLabel_MouseLeave
 
-                    Case pOblik.TextLabel
+                    Case ControlTypes.TextLabel
                         Dim TextLabel1 As New TextLabel With {.Name = dR("Name").ToString, .AutoSize = False, .BorderStyle = BorderStyle.None, .Left = CInt(dR("Left")), .Top = CInt(dR("Top")), .Width = CInt(dR("Width")), .Height = CInt(dR("Height"))}
                         TextLabel1.DisplayText = dR("DisplayText").ToString
                         TextLabel1.Text = dR("Text").ToString
@@ -139,7 +139,7 @@ Partial Public Class frmMainID
                         AddHandler TextLabel1.MouseEnter, AddressOf TextLabel_MouseEnter
                         AddHandler TextLabel1.MouseLeave, AddressOf TextLabel_MouseLeave
 
-                    Case pOblik.DataPictureBox
+                    Case ControlTypes.DataPictureBox
                         Dim DataPictureBox1 As New DataPictureBox With {.Name = dR("Name").ToString, .BorderStyle = BorderStyle.Fixed3D, .Left = CInt(dR("Left")), .Top = CInt(dR("Top")), .Width = CInt(dR("Width")), .Height = CInt(dR("Height"))}
                         DataPictureBox1.DisplayText = dR("DisplayText").ToString
                         DataPictureBox1.BackgroundImageLayout = ImageLayout.Stretch
@@ -159,7 +159,7 @@ Partial Public Class frmMainID
                         AddHandler DataPictureBox1.MouseLeave, AddressOf DataPictureBox_MouseLeave
 
 
-                    Case pOblik.FreePictureBox
+                    Case ControlTypes.FreePictureBox
                         Dim FreePictureBox1 As New FreePictureBox
                         FreePictureBox1.Name = dR("Name").ToString
                         FreePictureBox1.BorderStyle = BorderStyle.Fixed3D
@@ -186,7 +186,7 @@ Partial Public Class frmMainID
                         AddHandler FreePictureBox1.MouseEnter, AddressOf FreePictureBox_MouseEnter
                         AddHandler FreePictureBox1.MouseLeave, AddressOf FreePictureBox_MouseLeave
 
-                    Case pOblik.ShapedPanel
+                    Case ControlTypes.ShapedPanel
                         If CBool(dR("FrontSide")) Then
                             spanelFront.BackColor = System.Drawing.Color.FromArgb(CInt(dR("BackColor")))
                         Else
@@ -228,7 +228,7 @@ Partial Public Class frmMainID
                 Dim Hi As Integer
 
                 Select Case SelectedControlType
-                    Case pOblik.DataLabel
+                    Case ControlTypes.DataLabel
                         Wi = SelectedDataLabel.Width
                         SelectedDataLabel.AutoSize = True
                         SelectedDataLabel.Font = New System.Drawing.Font(tscomboboxFontName.Text, CSng(tscomboboxFontSize.Text), newFontStyle)
@@ -236,7 +236,7 @@ Partial Public Class frmMainID
                         SelectedDataLabel.AutoSize = False
                         SelectedDataLabel.Width = Wi
                         SelectedDataLabel.Height = Hi
-                    Case pOblik.DateTimeLabel
+                    Case ControlTypes.DateTimeLabel
                         Wi = SelectedDateTimeLabel.Width
                         SelectedDateTimeLabel.AutoSize = True
                         SelectedDateTimeLabel.Font = New System.Drawing.Font(tscomboboxFontName.Text, CSng(tscomboboxFontSize.Text), newFontStyle)
@@ -244,7 +244,7 @@ Partial Public Class frmMainID
                         SelectedDateTimeLabel.AutoSize = False
                         SelectedDateTimeLabel.Width = Wi
                         SelectedDateTimeLabel.Height = Hi
-                    Case pOblik.TextLabel
+                    Case ControlTypes.TextLabel
                         Wi = SelectedTextLabel.Width
                         SelectedTextLabel.AutoSize = True
                         SelectedTextLabel.Font = New System.Drawing.Font(tscomboboxFontName.Text, CSng(tscomboboxFontSize.Text), newFontStyle)
@@ -260,17 +260,17 @@ Partial Public Class frmMainID
 
     Private Sub subClearSelectedItemBorder()
         Select Case SelectedControlType
-            Case pOblik.DataLabel
+            Case ControlTypes.DataLabel
                 SelectedDataLabel.BorderStyle = BorderStyle.None
-            Case pOblik.DateTimeLabel
+            Case ControlTypes.DateTimeLabel
                 SelectedDateTimeLabel.BorderStyle = BorderStyle.None
-            Case pOblik.TextLabel
+            Case ControlTypes.TextLabel
                 SelectedTextLabel.BorderStyle = BorderStyle.None
-            Case pOblik.DataPictureBox
+            Case ControlTypes.DataPictureBox
                 SelectedDataPictureBox.BorderStyle = BorderStyle.Fixed3D
-            Case pOblik.FreePictureBox
+            Case ControlTypes.FreePictureBox
                 SelectedFreePictureBox.BorderStyle = BorderStyle.Fixed3D
-            Case pOblik.ShapedPanel
+            Case ControlTypes.ShapedPanel
                 SelectedsPanel.BorderColor = Color.White
         End Select
     End Sub
@@ -332,7 +332,7 @@ Partial Public Class frmMainID
 
             For Each dR As DataRow In dtDesign.Select(filter, "Zorder DESC")
                 Select Case CInt(dR("Tip"))
-                    Case pOblik.ShapedPanel
+                    Case ControlTypes.ShapedPanel
                         Dim BackColor As Integer = CInt(dR("BackColor"))
                         If BackColor <> transparent AndAlso BackColor <> white Then
                             BrushColor = Color.FromArgb(CInt(dR("BackColor")))
@@ -344,7 +344,7 @@ Partial Public Class frmMainID
                         If Not IsNothing(dR("BackgroundImage")) AndAlso Not IsDBNull(dR("BackgroundImage")) Then
                             e.Graphics.DrawImage(fnImageFromBytes(CType(dR("BackgroundImage"), Byte())), CardRect)
                         End If
-                    Case pOblik.DataLabel, pOblik.TextLabel
+                    Case ControlTypes.DataLabel, ControlTypes.TextLabel
                         FontForeColor = Color.FromArgb(CInt(dR("FontForeColor")))
                         RectAngle = New Rectangle(CInt(CInt(dR("Left")) / FaktorNaZgolemuvanje), CInt(CInt(dR("Top")) / FaktorNaZgolemuvanje), CInt(CInt(dR("Width")) / FaktorNaZgolemuvanje), CInt(CInt(dR("Height")) / FaktorNaZgolemuvanje))
                         strText = dR("Text").ToString
@@ -364,7 +364,7 @@ Partial Public Class frmMainID
                                 e.Graphics.DrawString(strText, font, brush, RectAngle, vFormat)
                             End Using
                         End Using
-                    Case pOblik.DateTimeLabel
+                    Case ControlTypes.DateTimeLabel
                         strText = ""
                         Dim vDateFormat As Integer = CInt(dR("DateTimeFormat"))
                         Dim DateSeparator As String = dR("DateSeparator").ToString
@@ -395,7 +395,7 @@ Partial Public Class frmMainID
                                 e.Graphics.DrawString(strText, font, brush, RectAngle, vFormat)
                             End Using
                         End Using
-                    Case pOblik.DataPictureBox
+                    Case ControlTypes.DataPictureBox
                         RectAngle = New Rectangle(CInt(CInt(dR("Left")) / FaktorNaZgolemuvanje), CInt(CInt(dR("Top")) / FaktorNaZgolemuvanje), CInt(CInt(dR("Width")) / FaktorNaZgolemuvanje), CInt(CInt(dR("Height")) / FaktorNaZgolemuvanje))
 
                         Dim backColor As Integer = CInt(dR("BackColor"))
@@ -408,7 +408,7 @@ Partial Public Class frmMainID
 
                         e.Graphics.DrawImage(My.Resources.UserPic, RectAngle)
 
-                    Case pOblik.FreePictureBox
+                    Case ControlTypes.FreePictureBox
                         RectAngle = New Rectangle(CInt(CInt(dR("Left")) / FaktorNaZgolemuvanje), CInt(CInt(dR("Top")) / FaktorNaZgolemuvanje), CInt(CInt(dR("Width")) / FaktorNaZgolemuvanje), CInt(CInt(dR("Height")) / FaktorNaZgolemuvanje))
 
                         Dim backColor As Integer = CInt(dR("BackColor"))

@@ -1,26 +1,6 @@
 Partial Public Class frmMainID
     Inherits System.Windows.Forms.Form
 
-    ' The item kinds under the other names the form's code uses; the values are those of
-    ' ControlTypes, which are the Tip values of a saved design.
-    Private Enum pOblik
-        NoControl = ControlTypes.NoControl
-        ShapedPanel = ControlTypes.ShapedPanel
-        DataLabel = ControlTypes.DataLabel
-        DateTimeLabel = ControlTypes.DateTimeLabel
-        DataPictureBox = ControlTypes.DataPictureBox
-        TextLabel = ControlTypes.TextLabel
-        FreePictureBox = ControlTypes.FreePictureBox
-    End Enum
-
-    Private Enum ControlType
-        cttextfield = ControlTypes.DataLabel
-        cttextdate = ControlTypes.DateTimeLabel
-        ctpictureuser = ControlTypes.DataPictureBox
-        ctfreelabel = ControlTypes.TextLabel
-        ctfreeimage = ControlTypes.FreePictureBox
-    End Enum
-
     ''' <summary>
     ''' Adds a row for the card side itself and one for each item on it. Zorder is the item's
     ''' place in the panel (0 on top); the side's row comes below all of its items.
