@@ -6,11 +6,13 @@ set -euo pipefail
 cd "$(dirname "$0")"
 ROOT=$PWD
 export MONO_IOMAP=all
+# "Microsoft Sans Serif", the forms' font, drawn with Liberation Sans (its metrics, unlike the fallback's).
+export FONTCONFIG_FILE="$ROOT/fonts.conf"
 
 install() {
     export DEBIAN_FRONTEND=noninteractive
     apt-get update -qq
-    apt-get install -y -qq mono-complete xvfb libgdiplus cups printer-driver-cups-pdf sqlite3 >/dev/null
+    apt-get install -y -qq mono-complete xvfb libgdiplus cups printer-driver-cups-pdf sqlite3 fonts-liberation >/dev/null
 }
 
 printer() {
