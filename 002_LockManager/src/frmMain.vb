@@ -109,6 +109,10 @@ Public Class frmMain
         subOpen(frmReports)
     End Sub
 
+    Private Sub tsbOperators_Click(sender As Object, e As EventArgs) Handles tsbOperators.Click
+        subOpen(frmOperators)
+    End Sub
+
     Private Sub tsbTokens_Click(sender As Object, e As EventArgs) Handles tsbTokens.Click
         subOpen(frmTokens)
     End Sub
