@@ -54,6 +54,7 @@ Public Class MainWindowTests
             New KeyValuePair(Of ToolStripItem, String)(frm.tsbCardPrint, "frmCardPrint"),
             New KeyValuePair(Of ToolStripItem, String)(frm.tsbUSB, "frmUSBLock"),
             New KeyValuePair(Of ToolStripItem, String)(frm.tsbReports, "frmReports"),
+            New KeyValuePair(Of ToolStripItem, String)(frm.tsbOperators, "frmOperators"),
             New KeyValuePair(Of ToolStripItem, String)(frm.tsbTokens, "frmTokens"),
             New KeyValuePair(Of ToolStripItem, String)(frm.tsbHolidays, "frmHolidays"),
             New KeyValuePair(Of ToolStripItem, String)(frm.tsbDB, "frmDatabase"),

@@ -1,7 +1,7 @@
 Imports LockManager
 
 ''' <summary>
-''' The record screens (locks, access levels, departments, tokens, holidays, users) driven through
+''' The record screens (locks, access levels, departments, tokens, operators, holidays, users) driven through
 ''' their own controls and buttons on a new site; the rows are read back from the site database.
 ''' Message boxes are answered Yes by a timer, which keeps their texts.
 ''' </summary>
@@ -204,6 +204,96 @@ Public Class RecordScreenTests
         Press(f, f.btnAdd)
         Press(f, f.btnAdd)
         Assert.Equal(Global.LockManager.My.Resources.msgEnterTokenName, seen.Last)
+        NoErrorSeen()
+    End Sub
+
+    <Fact>
+    Public Sub OperatorsAddedEditedDeletedAndTheirPermissionsGivenAtLogin()
+        Dim f As New frmOperators
+        Press(f, f.btnAdd)
+        f.txtOperator.Text = "anna"
+        f.txtNewPass.Text = "pw1"
+        f.txtConfirmPass.Text = "pw1"
+        f.cbLocks.Checked = True
+        f.cbUsers.Checked = True
+        Press(f, f.btnAdd)
+        Press(f, f.btnAdd)
+        f.txtOperator.Text = "bob"
+        f.txtNewPass.Text = "pw2"
+        f.txtConfirmPass.Text = "pw2"
+        Press(f, f.btnCheckAllOper)
+        f.cbLocks.Checked = False
+        Press(f, f.btnAdd)
+        f.dgvOperators.CurrentCell = f.dgvOperators(1, 1)
+        f.txtOldPass.Text = "pw1"
+        f.txtNewPass.Text = "pw9"
+        f.txtConfirmPass.Text = "pw9"
+        Press(f, f.btnSavePasswordOper)
+        f.dgvOperators.CurrentCell = f.dgvOperators(1, 2)
+        Press(f, f.btnEdit)
+        f.cbReports.Checked = False
+        Press(f, f.btnAdd)
+        Assert.Contains(Global.LockManager.My.Resources.msgSaveOperatorChanges, seen)
+        f.Close()
+        NoErrorSeen()
+
+        ' Sites, Locks, Access levels, Users, Operators, System, Reports, Cards as Login sets them.
+        Assert.Equal({False, True, False, True, False, False, False, False}, LogIn("anna", "pw9"))
+        Assert.Equal({True, False, True, True, True, True, False, True}, LogIn("bob", "pw2"))
+
+        Dim g As New frmOperators
+        g.Show()
+        g.dgvOperators.CurrentCell = g.dgvOperators(1, 2)
+        Press(g, g.btnDel)
+        Assert.Equal(Global.LockManager.My.Resources.msgDeleteOper, seen.Last)
+        Assert.Equal(0, Rows("SELECT * FROM OPERATORS WHERE NAME = 'bob'").Count)
+        NoErrorSeen()
+    End Sub
+
+    ''' <summary>
+    ''' Logs in on the login screen and gives which of the main window's items Login enabled.
+    ''' </summary>
+    Private Function LogIn(ByVal name As String, ByVal password As String) As Boolean()
+        Dim frm As New frmLogin
+        frm.Show()
+        frm.cboSite.Text = g_SiteName
+        frm.txtUsername.Text = name
+        frm.txtPassword.Text = password
+        Press(frm, frm.btnLogin)
+        Dim main = Global.LockManager.My.MyProject.Forms.frmMain
+        Dim enabled = New ToolStripItem() {main.tsbSites, main.tsbLocks, main.tsbAL, main.tsbUsers, main.tsbOperators, main.tsbSystem, main.tsbReports, main.tsbCards}.Select(Function(i) i.Enabled).ToArray
+        main.Close()
+        Return enabled
+    End Function
+
+    <Fact>
+    Public Sub OperatorsRefusedWithTheirMessages()
+        Dim f As New frmOperators
+        Press(f, f.btnAdd)
+        f.txtOperator.Text = "anna"
+        f.txtNewPass.Text = "pw1"
+        f.txtConfirmPass.Text = "pw2"
+        Press(f, f.btnAdd)
+        Assert.Equal(Global.LockManager.My.Resources.msgPassDontMatch, seen.Last)
+        f.txtOperator.Text = "Admin"
+        f.txtConfirmPass.Text = "pw1"
+        Press(f, f.btnAdd)
+        Assert.Equal(Global.LockManager.My.Resources.msgOperatorNameExist, seen.Last)
+        Press(f, f.btnExit)
+
+        Press(f, f.btnDel)
+        Assert.Equal(Global.LockManager.My.Resources.msgSelectOperator, seen.Last)
+        f.dgvOperators.CurrentCell = f.dgvOperators(1, 0)
+        Press(f, f.btnDel)
+        Assert.Equal(Global.LockManager.My.Resources.msgDeleteAdmin, seen.Last)
+        f.txtOldPass.Text = "wrong"
+        f.txtNewPass.Text = "new"
+        f.txtConfirmPass.Text = "new"
+        Press(f, f.btnSavePasswordOper)
+        Assert.Equal(Global.LockManager.My.Resources.msgNotValidOper, seen.Last)
+        Dim all = Rows("SELECT * FROM OPERATORS")
+        Assert.Equal(1, all.Count)
+        Assert.Equal("admin", all(0)("PASSWORD").ToString)
         NoErrorSeen()
     End Sub
 
