@@ -158,6 +158,7 @@ Public Class frmBlacklistCard
 
             MsgBox(My.Resources.msgBlacklistCardCreated)
             cmd.CommandText = "select * from CARD where cardID = " & int
+            FillTable("CARD")
             findRow = tblCard.Select("cardID = " & int)
             ' A card already in CARD is reset and reused; otherwise a new row is inserted. Dates
             ' use # literals in invariant M/d/yyyy order.

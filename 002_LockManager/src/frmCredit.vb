@@ -139,12 +139,8 @@ Public Class frmCredit
 
                 frmUsers.lblCreditAmount1.Text = intInitial.ToString
 
-                If intInitial > 0 Then
-
-                    cmd.CommandText = "UPDATE USERS SET CREDITENABLED = " & True & ", CREDITAMOUNT = " & intInitial & " WHERE REDBR = " & intUserID & ""
-                    ExecuteQuery()
-
-                End If
+                cmd.CommandText = "UPDATE USERS SET CREDITENABLED = " & True & ", CREDITAMOUNT = " & intInitial & " WHERE REDBR = " & intUserID & ""
+                ExecuteQuery()
 
                 Me.Close()
 

@@ -134,12 +134,13 @@ Partial Public Class frmLocks
 	End Sub
 
 	''' <summary>
-	''' The button does two jobs. In add or edit mode it only leaves edit mode and the form stays
-	''' open; otherwise it closes the form.
+	''' The button does two jobs. In add or edit mode it leaves edit mode and shows the saved lock
+	''' again, and the form stays open; otherwise it closes the form.
 	''' </summary>
 	Private Sub btnExit_Click(sender As Object, e As EventArgs) Handles btnExit.Click
 		If AddNew = True Or Edit = True Then
 			editEnd()
+			dgvLocks_CurrentCellChanged(Nothing, Nothing)
 		Else
 			Close()
 		End If

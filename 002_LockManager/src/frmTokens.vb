@@ -56,8 +56,11 @@ Public Class frmTokens
             Exit Sub
         End If
 
-        ' The duplicate check runs against tblTokens, the table filled on load, with single quotes
-        ' doubled so the name stays a literal inside the Select filter.
+        ' The duplicate check runs against tblTokens, read again here so that it holds the names
+        ' added in this sitting, with single quotes doubled so the name stays a literal inside the
+        ' Select filter.
+        cmd.CommandText = "SELECT * FROM TOKENS ORDER BY ID ASC"
+        FillTable("TOKENS")
         findRow = tblTokens.Select("TOKENNAME = '" & Replace(txtTokenName.Text, "'", "''") & "'")
 
         If findRow.Length >= 1 Then
@@ -65,13 +68,14 @@ Public Class frmTokens
             Exit Sub
         End If
 
-        cmd.CommandText = "select max(ID) from TOKENS"
-        GetMaxID()
         If Edit = False Then
             cmd.CommandText = "INSERT INTO TOKENS (TOKENNAME) VALUES (" _
                                 & "'" & Replace(txtTokenName.Text, "'", "''") & "')"
             ExecuteQuery()
-            dgvTokens.Rows.Add(intMaxID, txtTokenName.Text)
+            ' The new row's ID is the highest once it is in; AutoNumber does not reuse a deleted one.
+            cmd.CommandText = "select max(ID) from TOKENS"
+            GetMaxID()
+            dgvTokens.Rows.Add(intMaxID - 1, txtTokenName.Text)
         Else
             cmd.CommandText = "UPDATE TOKENS SET " _
                                 & "TOKENNAME='" & Replace(txtTokenName.Text, "'", "''") & "' " _

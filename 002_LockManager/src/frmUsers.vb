@@ -791,10 +791,10 @@ Public Class frmUsers
             ExecuteQuery()
             RefreshData()
             ' After the new card is linked, the old card ID is blacklisted until the user's
-            ' validity end date. CardID still holds the old ID from txtCardID, read before
-            ' RefreshData.
+            ' validity end date. CardID and dtpToTemp still hold the old ID from txtCardID and the
+            ' user's end date, read before RefreshData.
             If ReplacementCard Then
-                cmd.CommandText = "update card set blacklisted = 1,blacklisteduntil=#" & dtpToD.Value.Date.ToString("M/d/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "#" & "where cardID = " & CardID
+                cmd.CommandText = "update card set blacklisted = 1,blacklisteduntil=#" & dtpToTemp.Date.ToString("M/d/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "#" & "where cardID = " & CardID
                 ExecuteQuery()
             End If
 

@@ -118,7 +118,11 @@ Public Class CardJobTests
 
     <Fact>
     Public Sub UserCardIssuedThenReplaced()
+        cmd.CommandText = "INSERT INTO USERS (REDBR,NAME,DEPARTMENT,ACCESSLEVEL,VALIDFROM,VALIDTO,Token,Color) VALUES (2,'Adam',1,1,#1/1/2026#,#12/31/2099#,1,'-1')"
+        ExecuteQuery()
         Dim f As New frmUsers
+        f.Show()
+        f.dgvUsers.CurrentCell = f.dgvUsers("colName", 1)
         Press(f, f.btnCard)
         Assert.Contains(Global.LockManager.My.Resources.msgCardCreated, seen)
         Dim first = BitConverter.ToUInt32(UID, 0)
@@ -130,6 +134,10 @@ Public Class CardJobTests
         Assert.Equal(second.ToString, f.txtCardID.Text)
         Assert.Equal(first, BitConverter.ToUInt32(DesktopReadersDispatcher.ReadMifareClassicBlock(&H60, 13, g_byteCardSector, 2).BlockData, 0))
         Assert.True(Blacklisted(first))
+        ' Until the end date of its own user, not of the grid's first row.
+        cmd.CommandText = "select blacklisteduntil from card where cardID = " & first
+        FillTable("TEMP")
+        Assert.Equal(#12/31/2030#, CDate(tblTEMP.Rows(0)(0)))
     End Sub
 
     <Fact>
@@ -147,12 +155,23 @@ Public Class CardJobTests
         Dim h As New frmCreditHistory
         h.Show()
         Assert.Equal("200", h.lblTotal1.Text)
+        h.Close()
+        Global.LockManager.My.MyProject.Forms.frmCredit.cbRemove.Checked = True
+        creditAmount = "200"
+        Press(f, f.btnManageCredit)
+        Assert.Equal(0, BitConverter.ToUInt16(Block(g_byteCardSector, 1, HEP), 0))
+        cmd.CommandText = "select CREDITAMOUNT from USERS where REDBR = 1"
+        FillTable("TEMP")
+        Assert.Equal(0, CInt(tblTEMP.Rows(0)(0)))
     End Sub
 
     <Fact>
     Public Sub BlacklistCardForAnIssuedCard()
         cmd.CommandText = "insert into CARD (cardID,type,[USER],issuedate,Operator,validfrom,validto) values (305419896,22,1,#1/1/2026#,1,#1/1/2026#,#12/31/2030#)"
         ExecuteQuery()
+        ' The card on the reader was a clock card before; its row is reused.
+        Dim c As New frmClockCard
+        Press(c, c.btnCard)
         Dim f As New frmBlacklistCard
         Press(f, f.btnAddBL)
         Assert.Contains(Global.LockManager.My.Resources.msgBlacklistCardCreated, seen)

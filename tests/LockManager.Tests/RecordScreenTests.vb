@@ -114,6 +114,11 @@ Public Class RecordScreenTests
         Press(f, f.btnSave)
         Assert.Equal(Global.LockManager.My.Resources.msgEnterLockName, seen.Last)
         Assert.Equal("Lock 3", Rows("SELECT * FROM LOCKS WHERE LOCKID = 3")(0)("NAME").ToString)
+        ' Cancel shows the saved lock again.
+        f.txtLockRelay.Text = "7"
+        f.cbBacklight.Checked = Not f.cbBacklight.Checked
+        Press(f, f.btnExit)
+        Assert.Equal({"Lock 3", "3", "False"}, {f.txtLockName.Text, f.txtLockRelay.Text, f.cbBacklight.Checked.ToString})
     End Sub
 
     <Fact>
@@ -197,6 +202,17 @@ Public Class RecordScreenTests
         Press(f, f.btnDel)
         Dim names = Rows("SELECT * FROM TOKENS ORDER BY ID").Cast(Of DataRow).Select(Function(r) r("TokenName").ToString)
         Assert.Equal({"Card", "Keyfob XL", "Wristband", "Fob2"}, names)
+        ' After the newest is deleted, a new token shows its database ID; its name again is refused.
+        f.dgvTokens.CurrentCell = f.dgvTokens("colName", 3)
+        Press(f, f.btnDel)
+        For Each name In {"Fob3", "Fob3"}
+            Press(f, f.btnAdd)
+            f.txtTokenName.Text = name
+            Press(f, f.btnAdd)
+        Next
+        Assert.Equal(Global.LockManager.My.Resources.msgTokenExist, seen.Last)
+        Assert.Equal(Rows("SELECT MAX(ID) FROM TOKENS")(0)(0).ToString, f.dgvTokens("colID", 3).Value.ToString)
+        Press(f, f.btnExit)
 
         f.dgvTokens.CurrentCell = f.dgvTokens("colName", 0)
         Press(f, f.btnDel)
