@@ -23,27 +23,38 @@ Partial Class frmReadCard
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.lblCardInfo = New System.Windows.Forms.Label()
+        Me.btnOk = New System.Windows.Forms.Button()
         Me.SuspendLayout()
         '
         'lblCardInfo
         '
-        Me.lblCardInfo.AutoSize = True
         Me.lblCardInfo.Dock = System.Windows.Forms.DockStyle.Fill
         Me.lblCardInfo.Location = New System.Drawing.Point(0, 0)
-        Me.lblCardInfo.MaximumSize = New System.Drawing.Size(500, 0)
         Me.lblCardInfo.Name = "lblCardInfo"
-        Me.lblCardInfo.Size = New System.Drawing.Size(39, 13)
+        Me.lblCardInfo.Padding = New System.Windows.Forms.Padding(10)
+        Me.lblCardInfo.Size = New System.Drawing.Size(384, 158)
         Me.lblCardInfo.TabIndex = 0
         Me.lblCardInfo.Text = "Label1"
+        '
+        'btnOk
+        '
+        Me.btnOk.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.btnOk.Dock = System.Windows.Forms.DockStyle.Bottom
+        Me.btnOk.Location = New System.Drawing.Point(0, 158)
+        Me.btnOk.Name = "btnOk"
+        Me.btnOk.Size = New System.Drawing.Size(384, 42)
+        Me.btnOk.TabIndex = 1
+        Me.btnOk.Text = "OK"
+        Me.btnOk.UseVisualStyleBackColor = True
         '
         'frmReadCard
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.AutoSize = True
-        Me.AutoSizeMode = System.Windows.Forms.AutoSizeMode.GrowAndShrink
-        Me.ClientSize = New System.Drawing.Size(223, 68)
+        Me.CancelButton = Me.btnOk
+        Me.ClientSize = New System.Drawing.Size(384, 200)
         Me.Controls.Add(Me.lblCardInfo)
+        Me.Controls.Add(Me.btnOk)
         Me.MaximizeBox = False
         Me.MinimizeBox = False
         Me.Name = "frmReadCard"
@@ -57,4 +68,5 @@ Partial Class frmReadCard
     End Sub
 
     Friend WithEvents lblCardInfo As System.Windows.Forms.Label
+    Friend WithEvents btnOk As System.Windows.Forms.Button
 End Class

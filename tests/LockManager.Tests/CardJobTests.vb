@@ -180,6 +180,36 @@ Public Class CardJobTests
         Assert.Equal(Global.LockManager.My.Resources.CardTypeWrong & vbNewLine & "MifareUltralight", seen.Last)
     End Sub
 
+    ''' <summary>The Read card screen's text for the card now on the reader; OK closes it.</summary>
+    Private Shared Function ReadCard() As String
+        Dim r As New frmReadCard
+        r.Show()
+        Dim text = r.lblCardInfo.Text
+        Assert.Same(r.btnOk, r.CancelButton)
+        r.btnOk.PerformClick()
+        Assert.True(r.IsDisposed)
+        Return text
+    End Function
+
+    <Fact>
+    Public Sub ReadCardShowsUserClockAndBlankCardOrWhyNot()
+        Dim u As New frmUsers
+        Press(u, u.btnCard)
+        Dim text = ReadCard()
+        Assert.Contains("Type: User card" & vbCrLf & "Card owner: Anna", text)
+        Assert.EndsWith(Global.LockManager.My.Resources.msgNotBlacklisted, text)
+        Dim c As New frmClockCard
+        Press(c, c.btnCard)
+        Assert.Contains("Type: Clock card", ReadCard())
+        File.Delete(Path.Combine(folder, "DesktopCard.txt"))
+        Assert.Equal("Card ID: " & BitConverter.ToUInt32(UID, 0) & vbCrLf & "Type: Unknown", ReadCard())
+        Dim card = Path.Combine(folder, "DesktopCard.txt")
+        File.WriteAllText(card, File.ReadAllText(card).Replace("TYPE=8", "TYPE=0"))
+        Assert.Equal(Global.LockManager.My.Resources.CannotReadCard, ReadCard())
+        File.WriteAllText(Path.Combine(folder, "DesktopReader.txt"), "255")
+        Assert.Equal(Global.LockManager.My.Resources.DesktopReaderNotConnected, ReadCard())
+    End Sub
+
     <Fact>
     Public Sub EventCardWrittenThenReadIntoTheEventLog()
         Dim f As New frmEventCollectCard
