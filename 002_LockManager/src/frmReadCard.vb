@@ -38,7 +38,7 @@ Public Class frmReadCard
             FillTable("TEMP")
             cmd.Parameters.Clear()
             If tblTEMP.Rows.Count = 0 Then
-                lblCardInfo.Text = info & vbCrLf & My.Resources.lblType1 & ": " & My.Resources.lblUnknown
+                lblCardInfo.Text = info & vbCrLf & My.Resources.msgNotCALRENO
                 Exit Sub
             End If
             With tblTEMP.Rows(0)

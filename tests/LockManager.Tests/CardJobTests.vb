@@ -221,7 +221,7 @@ Public Class CardJobTests
         Press(c, c.btnCard)
         Assert.Contains("Type: Clock card", ReadCard())
         File.Delete(Path.Combine(folder, "DesktopCard.txt"))
-        Assert.Equal("Card ID: " & BitConverter.ToUInt32(UID, 0) & vbCrLf & "Type: Unknown", ReadCard())
+        Assert.Equal("Card ID: " & BitConverter.ToUInt32(UID, 0) & vbCrLf & Global.LockManager.My.Resources.msgNotCALRENO, ReadCard())
         Dim card = Path.Combine(folder, "DesktopCard.txt")
         File.WriteAllText(card, File.ReadAllText(card).Replace("TYPE=8", "TYPE=0"))
         Assert.Equal(Global.LockManager.My.Resources.CannotReadCard, ReadCard())
