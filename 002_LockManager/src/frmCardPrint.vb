@@ -31,6 +31,11 @@ Public Class frmCardPrint
 
 
     Private Sub frmCardPrint_Closing(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
+        ' Mono's preview control shows a printing status form at each preview and only hides it; left
+        ' open, it keeps the program running after the main window closes.
+        For Each frm In Application.OpenForms.Cast(Of Form).Where(Function(x) x.GetType.DeclaringType Is GetType(PrintControllerWithStatusDialog)).ToList
+            frm.Dispose()
+        Next
         FileSystemWatcher1.Dispose()
         MyBase.Dispose()
     End Sub
@@ -63,7 +68,7 @@ Public Class frmCardPrint
             tscomboUser.Items.Add(drUser("Name").ToString)
         Next
 
-        FileSystemWatcher1.Path = My.Application.Info.DirectoryPath & "\Card designs"
+        FileSystemWatcher1.Path = IO.Path.Combine(My.Application.Info.DirectoryPath, "Card designs")
         FileSystemWatcher1.NotifyFilter = IO.NotifyFilters.LastWrite Or IO.NotifyFilters.FileName
 
     End Sub

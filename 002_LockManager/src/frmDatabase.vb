@@ -125,7 +125,7 @@ Public Class frmDatabase
                 ' SelectedPath has no trailing backslash, so one is added to match currPath.
                 currBackupPath = FolderBrowserDialog1.SelectedPath & "\"
                 ' Restoring from the live database folder itself is refused.
-                If currBackupPath = currPath Then
+                If Path.GetFullPath(currBackupPath) = Path.GetFullPath(currPath) Then
                     MsgBox(My.Resources.msgDefaultDBLocation)
                 ElseIf Directory.GetFiles(currBackupPath, "*.accdb").Length = 0 Then
                     MsgBox(My.Resources.msgNoDBFiles)

@@ -22,6 +22,7 @@ Public Class frmLogin
             RefreshSites()
             If cboSite.Items.Count < 1 Then
                 frmSite.ShowDialog()
+                frmSite.Dispose()
                 RefreshSites()
             Else
 
@@ -60,6 +61,7 @@ Public Class frmLogin
                 MsgBox("Select site")
                 If cboSite.Items.Count = 0 Then
                     frmSite.ShowDialog()
+                    frmSite.Dispose()
                     RefreshSites()
                 End If
             Else

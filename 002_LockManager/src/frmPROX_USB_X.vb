@@ -23,6 +23,7 @@ Public Class frmPROX_USB_X
 
             Dim files = Directory.GetFiles(String.Format("{0}\", fwfolder), fileName, SearchOption.TopDirectoryOnly)
             Dim fileNames = Array.ConvertAll(files, Function(q) Path.GetFileNameWithoutExtension(q))
+            Array.Sort(fileNames)
 
             For Each fileN In fileNames
                 ' Only the part after the prefix is listed. For example, p263_v1.2.xha shows as

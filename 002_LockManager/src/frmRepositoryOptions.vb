@@ -24,7 +24,7 @@ Public Class frmRepositoryOptions
             If .ShowDialog() = System.Windows.Forms.DialogResult.OK Then
                 ' Choosing the application's own Database folder is ignored, and the label keeps
                 ' the folder it showed before.
-                If .SelectedPath = My.Application.Info.DirectoryPath + "\Database" Then
+                If IO.Path.GetFullPath(.SelectedPath).TrimEnd(IO.Path.DirectorySeparatorChar) = IO.Path.GetFullPath(My.Application.Info.DirectoryPath + "\Database") Then
                     Exit Sub
                 End If
                 lblFolder.Text = .SelectedPath

@@ -488,6 +488,7 @@ Public Class frmUsers
             cmd.CommandText = "UPDATE USERS SET ACTIVE=0 WHERE REDBR = " & dgvUsers.CurrentRow.Cells("colID").Value.ToString & ""
             ExecuteQuery()
             RefreshData()
+            rowIndex = 0
         End If
     End Sub
 

@@ -331,6 +331,7 @@ Module modDB
 
         End Select
         strGuest = ""
+        intUser = 0
     End Sub
 
     Friend Sub WriteCardHistory()

@@ -165,11 +165,18 @@ Public Class CardJobTests
 
     <Fact>
     Public Sub ClockCardThenNoReaderAndWrongCardRefused()
+        ' A user's card first: the clock card's row in the program log then names no user.
+        Dim u As New frmUsers
+        Press(u, u.btnCard)
+        File.Delete(Path.Combine(folder, "DesktopCard.txt"))
         Dim f As New frmClockCard
         Press(f, f.btnCard)
         Dim data = Block(g_byteCardSector, 0, HEP)
         Assert.Equal({CByte(Now.Year - 2000), CByte(51)}, {data(0), data(4)})
         Assert.Equal(51, CardType(BitConverter.ToUInt32(UID, 0)))
+        cmd.CommandText = "select * from ProgramLog where cardtype = 51"
+        FillTable("TEMP")
+        Assert.Equal(0, CInt(tblTEMP.Rows(0)("user")))
         File.WriteAllText(Path.Combine(folder, "DesktopReader.txt"), "255")
         Press(f, f.btnCard)
         Assert.Equal(Global.LockManager.My.Resources.DesktopReaderNotConnected, seen.Last)
@@ -198,9 +205,16 @@ Public Class CardJobTests
     <Fact>
     Public Sub ProxReaderFirmwareUpdateMovesTheBar()
         File.WriteAllText(Path.Combine(folder, "DesktopReader.txt"), "43")
+        ' Beside the shipped 1.0, a newer and an older file: listed in order, the newest chosen.
+        Dim fw = Path.Combine(folder, "Firmware", "43", "p263_v")
+        File.Copy(fw & "1.0.xha", fw & "1.1.xha", True)
+        File.Copy(fw & "1.0.xha", fw & "0.9.xha", True)
         Dim f As New frmPROX_USB_X
         Press(f, f.btnUpdate)
-        Assert.Equal("1.0", f.comboFirmware.Text)
+        File.Delete(fw & "1.1.xha")
+        File.Delete(fw & "0.9.xha")
+        Assert.Equal({"0.9", "1.0", "1.1"}, f.comboFirmware.Items.Cast(Of String))
+        Assert.Equal("1.1", f.comboFirmware.Text)
         Assert.True(f.pbFirmware.Maximum > 1)
         Assert.Equal(f.pbFirmware.Maximum, f.pbFirmware.Value)
     End Sub

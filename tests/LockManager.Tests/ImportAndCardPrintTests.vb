@@ -117,9 +117,20 @@ Public Class ImportAndCardPrintTests
             Call New BinaryFormatter().Serialize(s, design)
         End Using
 
+        Dim saved = Path.Combine(folder, "Card designs", "ImportAndCardPrintTests2.idcard")
+        File.Delete(saved)
         Dim f As New frmCardPrint
         f.Show()
         Application.DoEvents()
+        Assert.Equal({"+", "-"}, {f.tsbuttonZoomIn.Text, f.tsbuttonZoomOut.Text})
+        ' A design saved while the screen is open is listed.
+        File.Copy(Path.Combine(folder, "Card designs", "ImportAndCardPrintTests.idcard"), saved)
+        For i = 1 To 50
+            Application.DoEvents()
+            If f.tscomboDesign.Items.Contains("ImportAndCardPrintTests2") Then Exit For
+            Threading.Thread.Sleep(50)
+        Next
+        Assert.Contains("ImportAndCardPrintTests2", f.tscomboDesign.Items.Cast(Of String))
         f.tscomboDesign.SelectedItem = "ImportAndCardPrintTests"
         ' No user chosen: the page stays empty.
         Assert.Equal(0, Ink(f))
@@ -134,6 +145,9 @@ Public Class ImportAndCardPrintTests
         f.tsbuttonPrint.PerformClick()
         Assert.Contains(GetType(Drawing.Printing.StandardPrintController), controllers)
         Assert.DoesNotContain(seen, Function(m) m.StartsWith("Error in"))
+        ' Closed, it leaves no form open: the program ends when its last form closes.
+        f.Close()
+        Assert.Empty(Application.OpenForms)
     End Sub
 
     Private Shared Function DesignerPids() As Dictionary(Of Integer, Integer)

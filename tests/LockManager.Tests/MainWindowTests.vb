@@ -78,6 +78,20 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
+    Public Sub SitesOpenedByTheLoginWithNoSiteAreMadeAnewForTheMainWindow()
+        ' With no site in its list, Login opens Sites; that screen is disposed, so that the main
+        ' window's Sites is made anew with the sites as they are then.
+        Dim login As New frmLogin
+        login.Show()
+        Dim sites = Global.LockManager.My.MyProject.Forms.frmSite
+        login.cboSite.Items.Clear()
+        login.cboSite.Text = ""
+        login.btnLogin.PerformClick()
+        Assert.Contains("frmSite", seen)
+        Assert.True(sites.IsDisposed)
+    End Sub
+
+    <Fact>
     Public Sub LanguageItemStoresTheLanguageForTheNextStart()
         frm.tsbGerman.PerformClick()
         Assert.Equal("de", Global.LockManager.My.MySettings.Default.Language)

@@ -291,10 +291,14 @@ Public Class RecordScreenTests
         Press(f, f.btnReset)
         Assert.Equal(2, f.dgvUsers.Rows.Count)
 
+        ' Boris, in the last row, edited (the edit cancelled), then deleted; the screen then closes.
         f.cboSearchUser.SelectedItem = "Boris"
+        Press(f, f.btnEdit)
+        Press(f, f.btnExit)
         Press(f, f.btnDelete)
         Assert.Equal(0, CInt(Rows("SELECT * FROM USERS WHERE NAME = 'Boris'")(0)("ACTIVE")))
         Assert.Equal(1, f.dgvUsers.Rows.Count)
+        Press(f, f.btnExit)
         NoErrorSeen()
     End Sub
 

@@ -125,6 +125,13 @@ Public Class SystemJobTests
         Assert.Contains(Global.LockManager.My.Resources.msgFilesRestored, seen)
         Assert.Equal(1, CardSector)
         Assert.True(File.Exists(Path.Combine(folder, "Database", "Backup", "System created backup", Now.Year & "_" & Now.Month & "_" & Now.Day, Site & ".accdb")))
+
+        ' The live Database folder, as the dialog gives it, is refused (were it offered, the restore
+        ' screen is closed unanswered).
+        dialogAnswers.Enqueue(Sub(d) CType(d, FolderBrowserDialog).SelectedPath = Path.Combine(folder, "Database"))
+        onModal.Enqueue(Sub(f) f.Close())
+        Press(db, db.btnRestoreDB)
+        Assert.Equal(Global.LockManager.My.Resources.msgDefaultDBLocation, seen.Last)
     End Sub
 
     <Fact>
@@ -132,6 +139,11 @@ Public Class SystemJobTests
         Dim repo = Path.Combine(folder, "SystemJobRepository")
         Directory.CreateDirectory(repo)
         Dim opt As New frmRepositoryOptions
+        ' The live Database folder is ignored: the label keeps its folder.
+        Dim before = opt.lblFolder.Text
+        dialogAnswers.Enqueue(Sub(d) CType(d, FolderBrowserDialog).SelectedPath = Path.Combine(folder, "Database"))
+        Press(opt, opt.btnFolder)
+        Assert.Equal(before, opt.lblFolder.Text)
         dialogAnswers.Enqueue(Sub(d) CType(d, FolderBrowserDialog).SelectedPath = repo)
         Press(opt, opt.btnFolder)
         opt.txtZIPPassword.Text = "s3cret"
