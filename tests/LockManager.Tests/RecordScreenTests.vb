@@ -1,8 +1,9 @@
 Imports LockManager
 
 ''' <summary>
-''' The record screens (locks, access levels, departments, tokens, operators, holidays, users) driven through
-''' their own controls and buttons on a new site; the rows are read back from the site database.
+''' The record screens (locks, access levels, departments, tokens, operators, holidays, users)
+''' driven through their own controls and buttons on a new site; the rows are read back from the
+''' site database.
 ''' Message boxes are answered Yes by a timer, which keeps their texts.
 ''' </summary>
 Public Class RecordScreenTests
