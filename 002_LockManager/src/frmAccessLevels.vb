@@ -225,7 +225,7 @@ Public Class frmAccessLevels
                 cmd.CommandText = "DELETE FROM ACCESSLEVELS WHERE REDBR = " & dgvAL.CurrentRow.Cells("colID").Value.ToString & ""
                 ExecuteQuery()
                 RefreshData()
-
+                rowIndex = 0
             End If
 
         End If

@@ -122,6 +122,7 @@ Public Class frmDepartments
                     cmd.CommandText = "DELETE FROM DEPARTMENTS WHERE REDBR=" & dgvDepartments.CurrentRow.Cells("REDBR").Value.ToString() & ""
                     ExecuteQuery()
                     RefreshTable()
+                    rowIndex = 0
                 End If
             End If
         End If

@@ -150,6 +150,7 @@ Public Class frmTokens
             cmd.CommandText = "DELETE FROM TOKENS WHERE ID=" & Me.dgvTokens.CurrentRow.Cells("colID").Value.ToString & ""
             ExecuteQuery()
             Me.dgvTokens.Rows.Remove(dgvTokens.CurrentRow)
+            rowIndex = 0
         End If
     End Sub
 

@@ -339,7 +339,7 @@ Module modDB
     End Sub
 
     Friend Function CheckIfBlacklisted(cardID As UInteger) As Boolean
-        cmd.CommandText = "select * from card where (blacklisted = 1) AND (cardid = " & cardID.ToString & ")"
+        cmd.CommandText = "select * from card where (blacklisted = true) AND (cardid = " & cardID.ToString & ")"
         FillTable("CARD")
         If tblCard.Rows.Count = 0 Then
             Return False

@@ -87,9 +87,14 @@ Public Class AccessDatabaseTests
         ExecuteQuery()
         Assert.False(CheckIfBlacklisted(3000000001UI))
 
-        ' As frmUsers and frmBlacklistCard write it.
+        ' As frmUsers and frmBlacklistCard write it: until tomorrow is blacklisted, until yesterday not.
         cmd.CommandText = "update card set blacklisted = 1,blacklisteduntil=#" & Date.Today.AddDays(1).ToString("M/d/yyyy", CultureInfo.InvariantCulture) & "#where cardID = 3000000001"
         ExecuteQuery()
+        cmd.CommandText = "update card set blacklisted = 1,blacklisteduntil=#" & Date.Today.AddDays(-1).ToString("M/d/yyyy", CultureInfo.InvariantCulture) & "#where cardID = 3000000002"
+        ExecuteQuery()
+        Assert.True(CheckIfBlacklisted(3000000001UI))
+        Assert.False(CheckIfBlacklisted(3000000002UI))
+
         ' frmBlacklistCard's list: the columns both tables hold come back as TABLE.COLUMN.
         Dim cards = Fill("SELECT * FROM ((CARD LEFT JOIN OPERATORS ON OPERATORS.REDBR=CARD.OPERATOR) LEFT JOIN USERS ON USERS.REDBR=CARD.[USER]) WHERE CARD.CARDID <> 0 ", "CARD")
         Dim row = cards.Select("card.cardID = 3000000001").Single

@@ -225,6 +225,36 @@ Public Class RecordScreenTests
     End Sub
 
     <Fact>
+    Public Sub LastEditedRowDeletedThenAddCancelledBackInBrowseMode()
+        Dim t As New frmTokens
+        LastRowEditedDeletedThenAddCancelled(t, t.dgvTokens, "colName", t.txtTokenName, t.btnAdd, t.btnEdit, t.btnDel, t.btnExit)
+        Dim d As New frmDepartments
+        LastRowEditedDeletedThenAddCancelled(d, d.dgvDepartments, "NAME", d.txtDepartmentName, d.btnAdd, d.btnEdit, d.btnDel, d.btnExit)
+        Dim a As New frmAccessLevels
+        LastRowEditedDeletedThenAddCancelled(a, a.dgvAL, "colAL", a.txtAL, a.btnAdd, a.btnEdit, a.btnDel, a.btnExit)
+    End Sub
+
+    ''' <summary>Adds X1 and X2, renames the last row X3, deletes it, then Add and Cancel.</summary>
+    Private Sub LastRowEditedDeletedThenAddCancelled(ByVal f As Form, ByVal grid As DataGridView, ByVal column As String, ByVal name As TextBox, ByVal btnAdd As Button, ByVal btnEdit As Button, ByVal btnDel As Button, ByVal btnExit As Button)
+        For Each n In {"X1", "X2"}
+            Press(f, btnAdd)
+            name.Text = n
+            Press(f, btnAdd)
+        Next
+        grid.CurrentCell = grid(column, grid.Rows.Count - 1)
+        Press(f, btnEdit)
+        name.Text = "X3"
+        Press(f, btnAdd)
+        Press(f, btnDel)
+        Press(f, btnAdd)
+        Press(f, btnExit)
+        Assert.False(AddNew Or Edit, f.Name)
+        Assert.Equal(Global.LockManager.My.Resources.btnAdd, btnAdd.Text)
+        NoErrorSeen()
+        f.Close()
+    End Sub
+
+    <Fact>
     Public Sub OperatorsAddedEditedDeletedAndTheirPermissionsGivenAtLogin()
         Dim f As New frmOperators
         Press(f, f.btnAdd)
