@@ -12,7 +12,7 @@ export FONTCONFIG_FILE="$ROOT/fonts.conf"
 install() {
     export DEBIAN_FRONTEND=noninteractive
     apt-get update -qq
-    apt-get install -y -qq mono-complete xvfb libgdiplus cups printer-driver-cups-pdf sqlite3 fonts-liberation >/dev/null
+    apt-get install -y -qq mono-complete xvfb libgdiplus cups printer-driver-cups-pdf sqlite3 fonts-liberation poppler-utils >/dev/null
 }
 
 printer() {

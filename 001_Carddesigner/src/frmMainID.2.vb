@@ -194,6 +194,7 @@ Partial Public Class frmMainID
                     Dim objNewLabel As DateTimeLabel = New DateTimeLabel
                     objNewLabel.Name = strNewControlname
                     objNewLabel.Text = Format(Now, "dd/MM/yyyy")
+                    objNewLabel.Font = spanelFront.Font
                     objNewLabel.AutoSize = True
                     objNewLabel.Refresh()
                     objNewLabel.AutoSize = False
@@ -243,6 +244,7 @@ Partial Public Class frmMainID
                     Dim objNewLabel As DataLabel = New DataLabel
                     objNewLabel.Name = strNewControlname
                     objNewLabel.Text = objmenuuserItem.Text
+                    objNewLabel.Font = spanelFront.Font
                     objNewLabel.AutoSize = True
                     objNewLabel.Refresh()
                     objNewLabel.AutoSize = False
@@ -362,6 +364,7 @@ Partial Public Class frmMainID
             Dim objNewLabel As TextLabel = New TextLabel
             objNewLabel.Name = strNewControlname
             objNewLabel.Text = "Enter text here"
+            objNewLabel.Font = spanelFront.Font
             objNewLabel.AutoSize = True
             objNewLabel.Refresh()
             objNewLabel.AutoSize = False

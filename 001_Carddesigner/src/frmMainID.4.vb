@@ -310,6 +310,11 @@ Partial Public Class frmMainID
 
     Private Sub PrintDocument1_PrintPage(sender As System.Object, e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
         Try
+            If Not PrintDocument1.PrintController.IsPreview Then
+                ' On the printer the page is drawn in points scaled to 1/100 inch, where libgdiplus places and sizes text right.
+                e.Graphics.PageUnit = GraphicsUnit.Point
+                e.Graphics.ScaleTransform(0.72F, 0.72F)
+            End If
             Dim filter As String
 
             If PageToPrint = 1 Then
@@ -360,7 +365,7 @@ Partial Public Class frmMainID
                         vFormat.LineAlignment = StringAlignment.Center
                         vFormat.Trimming = StringTrimming.Word
                         Using brush As Brush = New Drawing2D.LinearGradientBrush(New Rectangle(50, 50, 5, 5), FontForeColor, FontForeColor, 25)
-                            Using font As Font = New Font(dR("FontName").ToString, CSng(CSng(dR("FontSize")) / FaktorNaZgolemuvanje), CType(dR("FontStyle"), FontStyle))
+                            Using font As Font = New Font(dR("FontName").ToString, CSng(CSng(dR("FontSize")) / FaktorNaZgolemuvanje * 100 / 72), CType(dR("FontStyle"), FontStyle), GraphicsUnit.World)
                                 e.Graphics.DrawString(strText, font, brush, RectAngle, vFormat)
                             End Using
                         End Using
@@ -391,7 +396,7 @@ Partial Public Class frmMainID
                         End Select
                         vFormat.LineAlignment = StringAlignment.Center
                         Using brush As Brush = New Drawing2D.LinearGradientBrush(New Rectangle(50, 50, 5, 5), FontForeColor, FontForeColor, 25)
-                            Using font As Font = New Font(dR("FontName").ToString, CSng(CSng(dR("FontSize")) / FaktorNaZgolemuvanje), CType(dR("FontStyle"), FontStyle))
+                            Using font As Font = New Font(dR("FontName").ToString, CSng(CSng(dR("FontSize")) / FaktorNaZgolemuvanje * 100 / 72), CType(dR("FontStyle"), FontStyle), GraphicsUnit.World)
                                 e.Graphics.DrawString(strText, font, brush, RectAngle, vFormat)
                             End Using
                         End Using

@@ -158,6 +158,11 @@ Public Class frmCardPrint
     Private Sub PrintDocument1_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) _
         Handles PrintDocument1.PrintPage
         Try
+            If Not PrintDocument1.PrintController.IsPreview Then
+                ' On the printer the page is drawn in points scaled to 1/100 inch, where libgdiplus places and sizes text right.
+                e.Graphics.PageUnit = GraphicsUnit.Point
+                e.Graphics.ScaleTransform(0.72F, 0.72F)
+            End If
             If rowUserForPrint Is Nothing Then
                 e.Cancel = True
                 Exit Sub
@@ -232,7 +237,7 @@ Public Class frmCardPrint
                             strFormat.LineAlignment = StringAlignment.Center
                             strFormat.Trimming = StringTrimming.Word
                             Using gbr As New Drawing2D.LinearGradientBrush(New Rectangle(50, 50, 5, 5), FrontColor, FrontColor, 25.0F)
-                                Using fnt As New Font(drElement("FontName").ToString, CType(drElement("FontSize") / FaktorNaZgolemuvanje, Single), CType(drElement("FontStyle"), FontStyle))
+                                Using fnt As New Font(drElement("FontName").ToString, CType(drElement("FontSize") / FaktorNaZgolemuvanje * 100 / 72, Single), CType(drElement("FontStyle"), FontStyle), GraphicsUnit.World)
                                     e.Graphics.DrawString(strText, fnt, gbr, rectField, strFormat)
                                 End Using
                             End Using
@@ -271,7 +276,7 @@ Public Class frmCardPrint
                             strFormat.LineAlignment = StringAlignment.Center
                             strFormat.Trimming = StringTrimming.Word
                             Using gbr As New Drawing2D.LinearGradientBrush(New Rectangle(50, 50, 5, 5), FrontColor, FrontColor, 25.0F)
-                                Using fnt As New Font(drElement("FontName").ToString, CType(drElement("FontSize") / FaktorNaZgolemuvanje, Single), CType(drElement("FontStyle"), FontStyle))
+                                Using fnt As New Font(drElement("FontName").ToString, CType(drElement("FontSize") / FaktorNaZgolemuvanje * 100 / 72, Single), CType(drElement("FontStyle"), FontStyle), GraphicsUnit.World)
                                     e.Graphics.DrawString(strText, fnt, gbr, rectField, strFormat)
                                 End Using
                             End Using
@@ -297,7 +302,7 @@ Public Class frmCardPrint
                         strFormat.LineAlignment = StringAlignment.Center
                         strFormat.Trimming = StringTrimming.Word
                         Using gbr As New Drawing2D.LinearGradientBrush(New Rectangle(50, 50, 5, 5), FrontColor, FrontColor, 25.0F)
-                            Using fnt As New Font(drElement("FontName").ToString, CType(drElement("FontSize") / FaktorNaZgolemuvanje, Single), CType(drElement("FontStyle"), FontStyle))
+                            Using fnt As New Font(drElement("FontName").ToString, CType(drElement("FontSize") / FaktorNaZgolemuvanje * 100 / 72, Single), CType(drElement("FontStyle"), FontStyle), GraphicsUnit.World)
                                 e.Graphics.DrawString(strText, fnt, gbr, rectField, strFormat)
                             End Using
                         End Using

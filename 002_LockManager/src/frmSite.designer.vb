@@ -65,6 +65,7 @@ Partial Class frmSite
         Me.dgvSite.RowHeadersVisible = False
         DataGridViewCellStyle2.Font = New System.Drawing.Font("Arial", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.dgvSite.RowsDefaultCellStyle = DataGridViewCellStyle2
+        Me.dgvSite.RowTemplate.Height = 23
         Me.dgvSite.Size = New System.Drawing.Size(394, 247)
         Me.dgvSite.TabIndex = 0
         '

@@ -93,6 +93,8 @@ Public Class CarddesignerTests
         frm.tsbuttonFreeImage.PerformClick()
         Dim p = frm.spanelFront
         Assert.Equal(9, p.Controls.Count)
+        ' A new text item is as high as a line of its font.
+        Assert.InRange(p.Controls("FreeText_tabFront0").Height, p.Controls("FreeText_tabFront0").Font.Height, Integer.MaxValue)
         Assert.IsType(Of DateTimeLabel)(p.Controls("ValidTo_tabFront"))
         Assert.IsType(Of DataLabel)(p.Controls("Details3_tabFront"))
         Assert.IsType(Of DataPictureBox)(p.Controls("Picture_tabFront"))
@@ -208,10 +210,20 @@ Public Class CarddesignerTests
 
     <Fact>
     Public Sub C5_PrintsThePreviewedDesignToThePdfPrinter()
+        ' Texts at 20, 15.75 (the card's) and 12 pt and a date, one under the other.
         frm.tsmiUserName.PerformClick()
         frm.tscomboboxFontSize.SelectedItem = "20"
-        Dim pdfs = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
-        Dim before = If(Directory.Exists(pdfs), Directory.GetFiles(pdfs).Length, 0)
+        frm.tsbuttonfreetext.PerformClick()
+        frm.tstextLabelText.Text = "Second text"
+        frm.tsbuttonfreetext.PerformClick()
+        frm.tstextLabelText.Text = "Third text"
+        frm.tscomboboxFontSize.SelectedItem = "12"
+        frm.tsmiEnd.PerformClick()
+        Dim items = frm.spanelFront.Controls.Cast(Of Control).ToList
+        For i = 0 To items.Count - 1
+            items(i).Top = 10 + i * (frm.spanelFront.Height - 20) \ items.Count
+        Next
+        Dim before = PrintedPdf.Count()
         Assert.Contains("PDF", frm.tscomboPrinters.Items.Cast(Of String))
         frm.tscomboPrinters.SelectedItem = "PDF"
 
@@ -219,11 +231,10 @@ Public Class CarddesignerTests
         frm.tsbuttonPrintPreview.PerformClick()
 
         Assert.False(printFromPreview)
-        For i = 1 To 60
-            If Directory.Exists(pdfs) AndAlso Directory.GetFiles(pdfs).Length > before Then Exit For
-            Threading.Thread.Sleep(500)
+        Dim printed = PrintedPdf.TextOfNext(before)
+        For Each c In items
+            Assert.Contains(c.Text, printed)
         Next
-        Assert.True(Directory.GetFiles(pdfs).Length > before, "no PDF landed in " & pdfs)
     End Sub
 
     <Fact>

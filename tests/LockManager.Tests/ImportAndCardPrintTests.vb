@@ -101,17 +101,19 @@ Public Class ImportAndCardPrintTests
     Public Sub DesignFilledWithTheChosenUsersDataAndPrinted()
         cmd.CommandText = "INSERT INTO USERS (REDBR,NAME,DEPARTMENT,ACCESSLEVEL,VALIDFROM,VALIDTO,ACTIVE) VALUES (1,'Anna',1,1,#1/1/2026#,#12/31/2030#,-1), (2,'Bartholomew Longname',1,1,#1/1/2026#,#12/31/2030#,-1)"
         ExecuteQuery()
-        ' A design as the Card designer saves it: the side, the user's name and the end of validity.
+        ' A design as the Card designer saves it: the side, the user's name, the end of validity and two texts.
         Dim design As New DataTable("Design")
         For Each c In ("Name:String FrontSide:Boolean Left:Int32 Top:Int32 Width:Int32 Height:Int32 Tip:Int32 DataItem:String FontName:String FontSize:Single " &
                 "FontStyle:Int32 BackgroundImage:Byte[] TextAlign:Int32 FontForeColor:Int32 Zorder:Int32 BackColor:Int32 Lanscape:Boolean Duplex:Boolean " &
-                "DateTimeFormat:Int32 DateSeparator:String DateFormat:String").Split(" "c).Select(Function(x) x.Split(":"c))
+                "DateTimeFormat:Int32 DateSeparator:String DateFormat:String Text:String").Split(" "c).Select(Function(x) x.Split(":"c))
             design.Columns.Add(c(0), Type.GetType("System." & c(1)))
         Next
         design.Rows.Add("Design", Nothing, Nothing, Nothing, Nothing, Nothing, 0, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, -1, Nothing, True, False)
         design.Rows.Add("spanelFront", True, 0, 0, 508, 328, 1, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, 2, -1)
         design.Rows.Add("Name_tabFront", True, 20, 20, 328, 30, 2, "Name", "DejaVu Sans", 15.75F, 0, Nothing, 1, -16777216, 1, 16777215)
         design.Rows.Add("ValidTo_tabFront", True, 20, 90, 328, 30, 3, "ValidTo", "DejaVu Sans", 15.75F, 0, Nothing, 1, -16777216, 0, 16777215, Nothing, Nothing, 0, "/", "dd,MM,yyyy")
+        design.Rows.Add("FreeText_tabFront0", True, 20, 150, 400, 45, 5, Nothing, "DejaVu Sans", 20.0F, 0, Nothing, 1, -16777216, 0, 16777215, Nothing, Nothing, Nothing, Nothing, Nothing, "Night porter")
+        design.Rows.Add("FreeText_tabFront1", True, 20, 230, 400, 30, 5, Nothing, "DejaVu Sans", 12.0F, 0, Nothing, 1, -16777216, 0, 16777215, Nothing, Nothing, Nothing, Nothing, Nothing, "Visitor pass")
         Directory.CreateDirectory(Path.Combine(folder, "Card designs"))
         Using s = File.Create(Path.Combine(folder, "Card designs", "ImportAndCardPrintTests.idcard"))
             Call New BinaryFormatter().Serialize(s, design)
@@ -139,11 +141,16 @@ Public Class ImportAndCardPrintTests
         f.tscomboUser.SelectedItem = "Bartholomew Longname"
         Assert.InRange(anna, 1, Ink(f) - 1)
 
-        ' Print: the page goes to the printer, not to the preview.
+        ' Print: the page goes to the printer, not to the preview, with every text.
         Dim controllers As New List(Of Type)
         AddHandler f.PrintDocument1.BeginPrint, Sub(s, e) controllers.Add(f.PrintDocument1.PrintController.GetType)
+        Dim before = PrintedPdf.Count()
         f.tsbuttonPrint.PerformClick()
         Assert.Contains(GetType(Drawing.Printing.StandardPrintController), controllers)
+        Dim printed = PrintedPdf.TextOfNext(before)
+        For Each item In {"Bartholomew Longname", "31/12/2030", "Night porter", "Visitor pass"}
+            Assert.Contains(item, printed)
+        Next
         Assert.DoesNotContain(seen, Function(m) m.StartsWith("Error in"))
         ' Closed, it leaves no form open: the program ends when its last form closes.
         f.Close()
