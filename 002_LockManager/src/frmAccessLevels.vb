@@ -260,6 +260,8 @@ Public Class frmAccessLevels
         For Each row As DataRow In tblAccessLevels.Rows
             dgvAL.Rows.Add(row.Item("name"), row.Item("redbr"))
         Next
+        ' Under Mono the current row was entered before its values were set.
+        dgvAL_CellEnter(dgvAL, Nothing)
     End Sub
 
     Private Sub subTekstVo_dgv()

@@ -17,11 +17,6 @@ Public Class frmDepartments
         g_FormSettings(Me)
 
         RefreshTable()
-        ' Columns exist only after RefreshTable binds the table. Column 1 is the name, since
-        ' column 0 holds the hidden key.
-        dgvDepartments.Columns(1).AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
-
-        subTekstVo_dgv()
 
         pnlDepartment.Visible = False
         ' This clears the first row's selection so the form opens with no department selected.
@@ -96,6 +91,11 @@ Public Class frmDepartments
         ' Column 0 is the REDBR key. It is hidden again after every refresh because rebinding
         ' regenerates the columns.
         dgvDepartments.Columns(0).Visible = False
+        ' Columns exist only after the table is bound. Column 1 is the name, since
+        ' column 0 holds the hidden key.
+        dgvDepartments.Columns(1).AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
+
+        subTekstVo_dgv()
     End Sub
 
     Private Sub btnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExit.Click

@@ -137,6 +137,9 @@ Public Class RecordScreenTests
         Assert.Equal("Staff", r("NAME").ToString)
         Assert.Equal("2,3,", r("LOCKS").ToString)
         Assert.Equal(16777214, CInt(r("HOURS")))
+        ' The lock boxes show the highlighted level, not the one just saved.
+        Dim shown = Rows("SELECT * FROM ACCESSLEVELS WHERE REDBR = " & f.dgvAL.CurrentRow.Cells("colID").Value.ToString)(0)("LOCKS").ToString.Split(","c, " "c)
+        Assert.All(f.dgvLocks.Rows.Cast(Of DataGridViewRow), Sub(l) Assert.Equal(shown.Contains(l.Cells("LOCKID").Value.ToString), CBool(l.Cells("colSelect").Value)))
 
         f.dgvAL.CurrentCell = f.dgvAL("colAL", 2)
         Press(f, f.btnEdit)
@@ -174,6 +177,8 @@ Public Class RecordScreenTests
         Assert.Equal("Kitchen B", Rows("SELECT * FROM DEPARTMENTS WHERE REDBR = 3")(0)("NAME").ToString)
         Assert.False(Edit)
         Assert.True(f.dgvDepartments.Enabled)
+        Assert.Equal(Global.LockManager.My.Resources.frmDepartments_dgvDepartmentsCol1, f.dgvDepartments.Columns(1).HeaderText)
+        Assert.Equal(DataGridViewAutoSizeColumnMode.Fill, f.dgvDepartments.Columns(1).AutoSizeMode)
         NoErrorSeen()
 
         Press(f, f.btnAdd)
