@@ -80,9 +80,13 @@ Partial Public Class frmMainID
 
             Select Case SelectedControlType
                 Case ControlTypes.FreePictureBox
-                    SelectedFreePictureBox.BackgroundImage = Image.FromFile(dialogOpenPicture.FileName)
+                    Dim imgOld As Image = SelectedFreePictureBox.BackgroundImage
+                    SelectedFreePictureBox.BackgroundImage = fnLoadImageCopy(dialogOpenPicture.FileName)
+                    If imgOld IsNot Nothing Then imgOld.Dispose()
                 Case ControlTypes.LandscapePanel
-                    SelectedsPanel.BackgroundImage = Image.FromFile(dialogOpenPicture.FileName)
+                    Dim imgOld As Image = SelectedsPanel.BackgroundImage
+                    SelectedsPanel.BackgroundImage = fnLoadImageCopy(dialogOpenPicture.FileName)
+                    If imgOld IsNot Nothing Then imgOld.Dispose()
             End Select
 
 
@@ -92,6 +96,12 @@ Partial Public Class frmMainID
 
 
     End Sub
+
+    Private Function fnLoadImageCopy(strFile As String) As Image
+        Using imgFile As Image = Image.FromFile(strFile)
+            Return New Bitmap(imgFile)
+        End Using
+    End Function
 
     Private Sub tsbuttonRemoveImage_Click(sender As System.Object, e As System.EventArgs) Handles tsbuttonRemoveImage.Click
 
