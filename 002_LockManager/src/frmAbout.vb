@@ -19,6 +19,12 @@ Public Class frmAbout
         Me.Close()
     End Sub
 
+    Private Sub frmAbout_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+        Dim img As System.Drawing.Image = Me.PictureBox1.Image
+        Me.PictureBox1.Image = Nothing
+        If img IsNot Nothing Then img.Dispose()
+    End Sub
+
     Private Sub lblWeb_Click(sender As Object, e As EventArgs) Handles lblWeb.Click
         Try
             Dim LinkToGo As String
