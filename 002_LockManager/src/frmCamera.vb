@@ -74,6 +74,7 @@ Public Class frmCamera
 
             'If camera was created, then enabling mixer functionality
             cameraControl.MixerEnabled = True
+            RemoveHandler cameraControl.OutputVideoSizeChanged, AddressOf Camera_OutputVideoSizeChanged
             AddHandler cameraControl.OutputVideoSizeChanged, AddressOf Camera_OutputVideoSizeChanged
             ' The overlay must be rebuilt whenever the output size changes, because it is sized to
             ' OutputVideoSize.
@@ -98,6 +99,7 @@ Public Class frmCamera
 
             ' The selection is normalized to 0..1, so it is scaled by the source resolution rather
             ' than by the window size.
+            Dim oldImage As Image = pictureBoxScreenshot.Image
             If _bZoomed Then
                 Dim w As Integer = cameraControl.Resolution.Width
                 Dim h As Integer = cameraControl.Resolution.Height
@@ -110,10 +112,12 @@ Public Class frmCamera
                 ' throw, and then no snapshot is shown.
                 Dim rect As New Rectangle(CInt(_MouseSelectionRect.left * w), CInt(_MouseSelectionRect.top * h), CInt((_MouseSelectionRect.right - _MouseSelectionRect.left) * w), CInt((_MouseSelectionRect.right - _MouseSelectionRect.left) * w * 148 / 124))
                 Dim bmpCropped As Bitmap = bmp.Clone(rect, bmp.PixelFormat)
+                bmp.Dispose()
                 pictureBoxScreenshot.Image = bmpCropped
             Else
                 pictureBoxScreenshot.Image = bmp
             End If
+            If oldImage IsNot Nothing AndAlso oldImage IsNot pictureBoxScreenshot.Image Then oldImage.Dispose()
 
             pictureBoxScreenshot.Update()
         Catch
