@@ -37,7 +37,7 @@ Public Class frmCardPrint
             frm.Dispose()
         Next
         FileSystemWatcher1.Dispose()
-        MyBase.Dispose()
+        BeginInvoke(New MethodInvoker(AddressOf Dispose))
     End Sub
 
     Private Sub frmCardPrint_Load(sender As Object, e As EventArgs) Handles MyBase.Load
@@ -134,6 +134,7 @@ Public Class frmCardPrint
             tscomboDesign.Items.Remove(Strings.Left(e.OldName, e.OldName.Length - 7))
             tscomboDesign.Items.Add(Strings.Left(e.Name, e.Name.Length - 7))
         Catch ex As Exception
+            subFillDesignList()
 
         End Try
     End Sub
@@ -194,7 +195,9 @@ Public Class frmCardPrint
                             End Using
                         End If
                         If Not drElement("BackgroundImage") Is Nothing AndAlso Not IsDBNull(drElement("BackgroundImage")) Then
-                            e.Graphics.DrawImage(fnImageFromBytes(drElement("BackgroundImage")), rectFront)
+                            Using imgBackground As Image = fnImageFromBytes(drElement("BackgroundImage"))
+                                e.Graphics.DrawImage(imgBackground, rectFront)
+                            End Using
                         End If
                     Case ControlTypes.DataLabel
                         Dim strText As String = ""
@@ -204,7 +207,7 @@ Public Class frmCardPrint
                             Case strDataItem = "Name", strDataItem Like "Detail*"
                                 strText = rowUserForPrint(strDataItem).ToString
                             Case strDataItem = "Department"
-                                drUser = tblDepartments.Select("Redbr = " & CStr(rowUserForPrint("Department").ToString)).FirstOrDefault
+                                drUser = If(IsDBNull(rowUserForPrint("Department")), Nothing, tblDepartments.Select("Redbr = " & CStr(rowUserForPrint("Department").ToString)).FirstOrDefault)
                                 If Not drUser Is Nothing Then strText = drUser("Name").ToString
                             Case strDataItem = "AccessLevel"
                                 Select Case CType(rowUserForPrint("AccessLevel"), Integer)
@@ -351,7 +354,7 @@ Public Class frmCardPrint
                                     fHeight = imgToPAint.Height
                                 End If
                                 Dim rectOdgovarajaten As Rectangle = New Rectangle(rectField.Left + (rectField.Width - fWidth) / 2, rectField.Top + (rectField.Height - fHeight) / 2, fWidth, fHeight)
-                                e.Graphics.DrawImage(fnImageFromBytes(rowUserForPrint("Picture")), rectOdgovarajaten)
+                                e.Graphics.DrawImage(imgToPAint, rectOdgovarajaten)
                             End Using
                         End If
                     Case ControlTypes.FreePictureBox
@@ -369,7 +372,9 @@ Public Class frmCardPrint
                             End Using
                         End If
                         If Not drElement("BackgroundImage") Is Nothing AndAlso Not IsDBNull(drElement("BackgroundImage")) Then
-                            e.Graphics.DrawImage(fnImageFromBytes(drElement("BackgroundImage")), rectField)
+                            Using imgBackground As Image = fnImageFromBytes(drElement("BackgroundImage"))
+                                e.Graphics.DrawImage(imgBackground, rectField)
+                            End Using
                         End If
 
                     Case Else
@@ -413,6 +418,7 @@ Public Class frmCardPrint
             subSetPrinterProperties()
             PrintPreviewControl1.InvalidatePreview()
         Catch ex As Exception
+            If tscomboDesign.Text <> "" Then MsgBox("Error in subOpenProject " & vbNewLine & ex.Message)
 
         End Try
 
