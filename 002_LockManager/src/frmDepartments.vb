@@ -150,7 +150,7 @@ Public Class frmDepartments
         ' The duplicate check runs against the loaded grid table, not the database, so it only
         ' sees rows from the last refresh. Quotes are doubled because the name sits inside a
         ' quoted filter expression.
-        findRow = tblDepartments.Select("NAME = '" + txtDepartmentName.Text.Replace("'", "''") + "'")
+        findRow = tblDepartments.Select("NAME = '" + txtDepartmentName.Text.Replace("'", "''") + "'" + If(Edit, " AND REDBR <> " & dgvDepartments.CurrentRow.Cells("REDBR").Value.ToString(), ""))
 
         If findRow.Length >= 1 Then
             MsgBox(My.Resources.msgDepartmentExist)

@@ -179,6 +179,12 @@ Public Class RecordScreenTests
         Assert.True(f.dgvDepartments.Enabled)
         Assert.Equal(Global.LockManager.My.Resources.frmDepartments_dgvDepartmentsCol1, f.dgvDepartments.Columns(1).HeaderText)
         Assert.Equal(DataGridViewAutoSizeColumnMode.Fill, f.dgvDepartments.Columns(1).AutoSizeMode)
+        ' The edited row is not its own duplicate.
+        f.dgvDepartments.CurrentCell = f.dgvDepartments("NAME", 2)
+        Press(f, f.btnEdit)
+        f.txtDepartmentName.Text = "KITCHEN B"
+        Press(f, f.btnAdd)
+        Assert.Equal("KITCHEN B", Rows("SELECT * FROM DEPARTMENTS WHERE REDBR = 3")(0)("NAME").ToString)
         NoErrorSeen()
 
         Press(f, f.btnAdd)
