@@ -79,7 +79,7 @@ Public Class frmDownload
     Private Sub dgvSites_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvSites.CellClick
         Me.Cursor = Cursors.WaitCursor
         Try
-            If e.ColumnIndex <> colUpdate.Index Then
+            If e.ColumnIndex <> colUpdate.Index OrElse e.RowIndex < 0 Then
                 ' Exit Sub skips the cursor reset at the end, so it is reset here.
                 Me.Cursor = Cursors.Default : Exit Sub
             End If
@@ -110,9 +110,13 @@ Public Class frmDownload
             End If
             Using zip1 As ZipFile = ZipFile.Read(SyncOptions.Folder & "\" & dgvSites.Item(0, e.RowIndex).Value.ToString & ".zip")
                 zip1.Password = SyncOptions.ZIPPassword
-                ' Every entry in the archive is extracted into the local folder, and existing
-                ' files with the same names are replaced without asking.
-                zip1.ExtractAll(LocalDBPath, ExtractExistingFileAction.OverwriteSilently)
+                ' Only the entry named after the selected site's database is extracted into the
+                ' local folder, and an existing file with that name is replaced without asking.
+                For Each entry As ZipEntry In zip1
+                    If String.Equals(entry.FileName, siteDBFileName, StringComparison.OrdinalIgnoreCase) Then
+                        entry.ExtractWithPassword(LocalDBPath, ExtractExistingFileAction.OverwriteSilently, SyncOptions.ZIPPassword)
+                    End If
+                Next
             End Using
             ' The open site is reloaded only when it is the one just replaced.
             If siteName = g_SiteName Then
