@@ -364,6 +364,7 @@ Public Class frmEventCollectCard
                         dt.Rows.Add(rowd)
                     End If
                 Next
+                rowsaffected = gACC_DA_Events.Update(dt)
                 ' The title shows block reads attempted / events of this lock found /
                 ' rowsaffected.
                 Me.Text = readCounter & " / " & eventmincount & " / " & rowsaffected
@@ -374,7 +375,6 @@ Public Class frmEventCollectCard
                 dtpToD.Value = stop_
                 dtpToT.Value = stop_
                 cboLocks.SelectedValue = room
-                gACC_DA_Events.Update(dt)
                 MsgBox(My.Resources.msgEventCardPeriod & " " & start & " - " & stop_ & vbNewLine &
                            eventmincount.ToString & " " & My.Resources.msgEventCardNoEvents1 & " " & room_name & " " &
                            My.Resources.msgEventCardNoEvents2 & " " & start & " - " & OldEventDate & "." & vbNewLine &
@@ -399,7 +399,7 @@ Public Class frmEventCollectCard
             If (IO.File.Exists(strURL)) Then
                 Help.ShowHelp(Me, strURL, HelpNavigator.Topic, "EventCollect.html")
             Else
-                Help.ShowHelp(Me, Application.StartupPath & "\Help\PROAen", HelpNavigator.Topic, "EventCollect.html")
+                Help.ShowHelp(Me, Application.StartupPath & "\Help\PROAen.chm", HelpNavigator.Topic, "EventCollect.html")
             End If
         Catch ex As Exception
             MsgBox("Error in " & System.Reflection.MethodBase.GetCurrentMethod().Name & ", Exception:  ," & ex.Message)
