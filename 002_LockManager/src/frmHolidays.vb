@@ -68,9 +68,9 @@ Public Class frmHolidays
                 cmd.CommandText = "INSERT INTO Holidays (HolidayID,HolidayName,DateFrom,DateTo,Enabled) VALUES (" & row.Cells(0).Value.ToString() & "," &
                                     QuotedName & ",#" & dateDateFrom.ToString("M/d/yyyy", CultureInfo.InvariantCulture) & "#,#" & dateDateTo.ToString("M/d/yyyy", CultureInfo.InvariantCulture) & "#," & row.Cells(2).Value.GetHashCode() & ")"
                 ExecuteQuery()
-                SaveFromTemplate = False
-                Me.Close()
             Next
+            SaveFromTemplate = False
+            Me.Close()
         Else
             Me.Close()
         End If
@@ -79,13 +79,13 @@ Public Class frmHolidays
     ''' Saves the edited row at once, keyed by the colID value. The saved row keeps the same ID.
     ''' </summary>
     Private Sub dgvHolidays_CellEndEdit(sender As Object, e As DataGridViewCellEventArgs) Handles dgvHolidays.CellEndEdit
-        Dim dateDateFrom As DateTime = CDate(dgvHolidays.CurrentRow.Cells(3).Value.ToString())
-        Dim dateDateTo As DateTime = CDate(dgvHolidays.CurrentRow.Cells(4).Value.ToString())
-        Dim QuotedName As String = QuoteString(dgvHolidays.CurrentRow.Cells(1).Value.ToString())
         Try
             If IsNothing(dgvHolidays.CurrentRow.Cells("colName").Value) Then
                 MsgBox(My.Resources.msgHolidayName)
             Else
+                Dim dateDateFrom As DateTime = CDate(dgvHolidays.CurrentRow.Cells(3).Value.ToString())
+                Dim dateDateTo As DateTime = CDate(dgvHolidays.CurrentRow.Cells(4).Value.ToString())
+                Dim QuotedName As String = QuoteString(dgvHolidays.CurrentRow.Cells(1).Value.ToString())
                 ' Only month and day are compared, as month*100+day, and the year is ignored. For
                 ' example, From 12/25 gives 1225 and To 1/2 gives 102. Since 102 is less than
                 ' 1225, To is set equal to From, so a range cannot run across New Year.
@@ -121,7 +121,7 @@ Public Class frmHolidays
                 Help.ShowHelp(Me, strHelpFileName, HelpNavigator.Topic, "Holidays0.html")
             Else
                 ' Used when no help file exists for the current language.
-                Help.ShowHelp(Me, Application.StartupPath + "\Help\PROAen", HelpNavigator.Topic, "Holidays0.html")
+                Help.ShowHelp(Me, Application.StartupPath + "\Help\PROAen.chm", HelpNavigator.Topic, "Holidays0.html")
             End If
         Catch ex As Exception
             MsgBox("Error in " & MethodInfo.GetCurrentMethod().Name & ", Exception:  ," & ex.Message)
@@ -140,6 +140,7 @@ Public Class frmHolidays
     Private Sub dgvHolidays_EditingControlShowing(sender As Object, e As DataGridViewEditingControlShowingEventArgs) _
                 Handles dgvHolidays.EditingControlShowing
         ' Keystrokes typed into any cell being edited go through AllowAlphaNumeric.
+        RemoveHandler e.Control.KeyPress, AddressOf cell_KeyPress
         AddHandler e.Control.KeyPress, AddressOf cell_KeyPress
     End Sub
     Private Sub cell_KeyPress(sender As Object, e As KeyPressEventArgs)
@@ -237,8 +238,8 @@ Public Class frmHolidays
                             dateDateFrom = #1/1/2017#
                             dateDateTo = #1/1/2017#
                             dgvHolidays.Rows.Add(1, "Jour de l'an", True, dateDateFrom, dateDateTo)
-                            dateDateFrom = #4/1/2017#
-                            dateDateTo = #4/1/2017#
+                            dateDateFrom = #4/17/2017#
+                            dateDateTo = #4/17/2017#
                             dgvHolidays.Rows.Add(2, "Lundi de Pâques", True, dateDateFrom, dateDateTo)
                             dateDateFrom = #5/1/2017#
                             dateDateTo = #5/1/2017#
@@ -252,8 +253,8 @@ Public Class frmHolidays
                             dateDateFrom = #6/5/2017#
                             dateDateTo = #6/5/2017#
                             dgvHolidays.Rows.Add(6, "Lundi de Pentecôte", True, dateDateFrom, dateDateTo)
-                            dateDateFrom = #6/14/2017#
-                            dateDateTo = #6/14/2017#
+                            dateDateFrom = #7/14/2017#
+                            dateDateTo = #7/14/2017#
                             dgvHolidays.Rows.Add(7, "Fête nationale", True, dateDateFrom, dateDateTo)
                             dateDateFrom = #8/15/2017#
                             dateDateTo = #8/15/2017#

@@ -389,6 +389,7 @@ Public Class RecordScreenTests
         Assert.Equal("Jour de l'an", all(0)("HolidayName").ToString)
         Assert.True(CBool(all(0)("Enabled")))
         Assert.False(CBool(all(12)("Enabled")))
+        Assert.Equal(#7/14/2017#, CDate(all(6)("DateFrom")))
         NoErrorSeen()
     End Sub
 
