@@ -61,6 +61,7 @@ Public Class frmImportUsers
         Me.dtpTo.Value = Now.Date.AddYears(1)
     End Sub
     Private Sub btnOpenExcel_Click(sender As Object, e As EventArgs) Handles btnOpenExcel.Click
+        Dim xlsConnection As OleDbConnection = Nothing
         Try
             Dim openFileExcel As New OpenFileDialog With {
                 .Filter = "Excel files|*.xlsx",
@@ -71,7 +72,7 @@ Public Class frmImportUsers
                 Return
             End If
 
-            Dim xlsConnection As New OleDbConnection($"provider=Microsoft.ACE.OLEDB.12.0; Data Source='{openFileExcel.FileName}'; Extended Properties=Excel 12.0;")
+            xlsConnection = New OleDbConnection($"provider=Microsoft.ACE.OLEDB.12.0; Data Source='{openFileExcel.FileName}'; Extended Properties=Excel 12.0;")
             xlsConnection.Open()
             Dim Sheets As DataTable = xlsConnection.GetSchema("Tables")
             For Each row As DataRow In Sheets.Rows
@@ -122,7 +123,8 @@ Public Class frmImportUsers
                 .DefaultValue = My.Resources.ImportStatusNotChecked
             }
 
-            dtExcelUsers.Columns.Add(ImportColumnName, GetType(String)).SetOrdinal(0)
+            dtExcelUsers.Columns.Add(ColumnImportStatus)
+            ColumnImportStatus.SetOrdinal(0)
             dgvExcel.DataSource = dtExcelUsers
             xlsConnection.Close()
 
@@ -139,6 +141,8 @@ Public Class frmImportUsers
             btnCheckData.Enabled = False
             btnImport.Enabled = False
             MsgBox(ex.ToString)
+        Finally
+            If xlsConnection IsNot Nothing Then xlsConnection.Dispose()
         End Try
     End Sub
     Private Sub ShowData()
@@ -157,6 +161,7 @@ Public Class frmImportUsers
                 Next
             Else
                 col.Visible = False
+                col.HeaderText = col.DataPropertyName
             End If
         Next
         'excel zu user feldern
@@ -428,7 +433,7 @@ Public Class frmImportUsers
                 For Each row As DataRow In rows
                     Dim DepartmentNAme As String = row(DepartmentsCol).ToString.ToUpper
                     If DepartmentsToAdd.FindIndex(Function(a) a.ToUpper = DepartmentNAme) >= 0 Then Continue For
-                    If DepartmentNAme = Me.ComboDepartment.Text Then Continue For
+                    If DepartmentNAme = Me.ComboDepartment.Text.ToUpper Then Continue For
                     If tblDepartments.Select($"Name = '{DepartmentNAme.Replace("'", "''")}'").FirstOrDefault IsNot Nothing Then Continue For
                     DepartmentsToAdd.Add(row(DepartmentsCol).ToString)
                 Next
@@ -461,7 +466,7 @@ Public Class frmImportUsers
                 For Each row As DataRow In rows
                     Dim AccessLevelName As String = row(ALCol).ToString.ToUpper
                     If AccessLevelsToadd.FindIndex(Function(a) a.ToUpper = AccessLevelName) >= 0 Then Continue For
-                    If AccessLevelName = Me.ComboAL.Text Then Continue For
+                    If AccessLevelName = Me.ComboAL.Text.ToUpper Then Continue For
                     If tblAccessLevels.Select($"Name = '{AccessLevelName.Replace("'", "''")}'").FirstOrDefault IsNot Nothing Then Continue For
                     AccessLevelsToadd.Add(row(ALCol).ToString)
                 Next
