@@ -39,6 +39,7 @@ Partial Public Class frmLocks
 		cbWednesday.Text = My.Resources.Resources.cbWednesday
 		cbThursday.Text = My.Resources.Resources.cbThursday
 		cbFriday.Text = My.Resources.Resources.cbFriday
+		cbSaturday.Text = My.Resources.Resources.cbSaturday
 		cbSunday.Text = My.Resources.Resources.cbSunday
 		cbHolidays.Text = My.Resources.Resources.cbHolidays
 		btnCheckDays.Text = My.Resources.Resources.btnCheckDays
@@ -170,6 +171,7 @@ Partial Public Class frmLocks
 		btnInitCard.Enabled = True
 		btnConfigCard.Enabled = True
 		Edit = False
+		AddNew = False
 	End Sub
 
 End Class
