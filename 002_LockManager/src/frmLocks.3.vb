@@ -448,6 +448,9 @@ Partial Public Class frmLocks
                 ' Low byte first, so a reduction of 300 becomes 44 then 1.
                 byteData(4) = (CType(txtCreditReduce.Text, Integer) And &HFF)
                 byteData(5) = CType(txtCreditReduce.Text, Integer) >> 8
+            Else
+                byteData(4) = 0
+                byteData(5) = 0
             End If
 
 
@@ -458,9 +461,9 @@ Partial Public Class frmLocks
 
 
             If cbBacklight.Checked Then
-                byteData(8) = byteData(8) Or CByte(1 << 0)
+                byteData(8) = CByte(1 << 0)
             Else
-                byteData(8) = byteData(8) And CByte(255 - (1 << 0))
+                byteData(8) = 0
             End If
 
             'forma rucno daden alarm
@@ -527,8 +530,7 @@ Partial Public Class frmLocks
 
             ' The buffer holds 97 bytes at 4 per enabled holiday (day from, month from, day to,
             ' month to), and the years are dropped. The six holiday blocks take 96 bytes, so 24
-            ' holidays fit; a 25th overflows the array and throws after the settings blocks are
-            ' already written.
+            ' holidays fit; enabled holidays past the 24th are not written to the card.
             Dim byteHolidaysAll(96) As Byte
 
             ' Unused slots stay 0 on the card.
@@ -538,7 +540,7 @@ Partial Public Class frmLocks
 
             intHolidayCounter = 0
             For Each rowHolidays As DataRow In tblHolidays.Rows
-                If CType(rowHolidays("Enabled"), Boolean) Then
+                If CType(rowHolidays("Enabled"), Boolean) AndAlso intHolidayCounter + 3 < 96 Then
                     dateHolidaysFrom = rowHolidays("DateFrom")
                     dateHolidaysTo = rowHolidays("DateTo")
                     byteHolidaysDayFrom = CType(dateHolidaysFrom.Day, Byte)

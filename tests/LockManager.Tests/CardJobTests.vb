@@ -100,6 +100,9 @@ Public Class CardJobTests
         Press(f, f.btnInitCard)
         Assert.Contains(Global.LockManager.My.Resources.msgInitCardCreated, seen)
         Assert.Equal(2, Block(1, 1, kluc)(15))
+        ' Credit off and backlight as set: nothing left over from the block before.
+        Assert.Equal({0, 0}, Block(2, 0, kluc).Skip(4).Take(2).Select(Function(b) CInt(b)))
+        Assert.InRange(Block(2, 0, kluc)(8), 0, 1)
         Press(f, f.btnConfigCard)
         Assert.Contains(Global.LockManager.My.Resources.msgConfigCardCreated, seen)
         Assert.Equal({&H55, &H56}, Block(g_byteCardSector, 0, HEP).Skip(3).Take(2).ToArray)
