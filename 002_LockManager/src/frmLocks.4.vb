@@ -114,6 +114,7 @@ Partial Public Class frmLocks
 
             For i As Integer = 0 To 3
                 dgvAutoOpen.Rows.Add(rowTask("task" & (i + 1).ToString & "time").ToString, taskAction(i))
+                taskDays = 0
                 If rowTask("Task" & (i + 1).ToString & "WD").ToString <> "" Then
                     taskDays = rowTask("Task" & (i + 1).ToString & "WD")
                 End If
