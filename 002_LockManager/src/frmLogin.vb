@@ -27,8 +27,8 @@ Public Class frmLogin
             Else
 
             End If
-            txtUsername.Text = "admin"
-            txtPassword.Text = "admin"
+            txtUsername.Text = ""
+            txtPassword.Text = ""
             txtUsername.Select()
 
         Catch ex As Exception
@@ -95,6 +95,7 @@ Public Class frmLogin
 
         Catch ex As Exception
             MsgBox("Error in " & System.Reflection.MethodInfo.GetCurrentMethod.Name & ", Exception:  ," & ex.Message)
+            btnLogin.Enabled = True
         End Try
 
 

@@ -87,6 +87,8 @@ Public Class MainWindowTests
         Dim sites = Global.LockManager.My.MyProject.Forms.frmSite
         login.cboSite.Items.Clear()
         login.cboSite.Text = ""
+        login.txtUsername.Text = "admin"
+        login.txtPassword.Text = "admin"
         login.btnLogin.PerformClick()
         Assert.Contains("frmSite", seen)
         Assert.True(sites.IsDisposed)
