@@ -19,7 +19,10 @@ Public Class frmPROX_USB_X
 
     Private Sub frmPROX_USB_X_Load(sender As Object, e As EventArgs) Handles Me.Load
         Try
-            If Not Directory.Exists(fwfolder) Then Exit Sub
+            If Not Directory.Exists(fwfolder) Then
+                btnUpdate.Enabled = False
+                Exit Sub
+            End If
 
             Dim files = Directory.GetFiles(String.Format("{0}\", fwfolder), fileName, SearchOption.TopDirectoryOnly)
             Dim fileNames = Array.ConvertAll(files, Function(q) Path.GetFileNameWithoutExtension(q))
