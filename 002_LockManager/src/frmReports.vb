@@ -367,16 +367,15 @@ Public Class frmReports
                     Exit Sub
                 End If
 
-            Else
-                If cbAllEventDoor.Checked = False Then
-                    If IsNothing(cboDoorEvent.SelectedValue) Then
-                        MsgBox(My.Resources.msgSelectValidLock)
-                        btnShow.Enabled = True
-                        Exit Sub
-                    End If
-                End If
-
             End If
+            If cbAllEventDoor.Checked = False Then
+                If IsNothing(cboDoorEvent.SelectedValue) Then
+                    MsgBox(My.Resources.msgSelectValidLock)
+                    btnShow.Enabled = True
+                    Exit Sub
+                End If
+            End If
+
             If cbAllEventUser.Checked Then
                 strMaintainer = strMaintainer & My.Resources.lblUser & ":" & cbAllEventUser.Text & vbNewLine
             Else
@@ -540,7 +539,7 @@ Public Class frmReports
             If System.IO.File.Exists(HelpFile) Then
                 Help.ShowHelp(Me, HelpFile, HelpNavigator.Topic, "Reports.html")
             Else
-                Help.ShowHelp(Me, Application.StartupPath & "\Help\PROAen", HelpNavigator.Topic, "Reports.html")
+                Help.ShowHelp(Me, Application.StartupPath & "\Help\PROAen.chm", HelpNavigator.Topic, "Reports.html")
             End If
         Catch ex As Exception
             ' Errors are reported in a message box and not rethrown.
