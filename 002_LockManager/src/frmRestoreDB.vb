@@ -47,7 +47,7 @@ Public Class frmRestoreDB
         destDir = lblDBLocation.Text
         'Proveri dali ova postoi
 
-        backupDir = destDir & "\Backup\System created backup\" & Now.Year.ToString + "_" + Now.Month.ToString + "_" + Now.Day.ToString
+        backupDir = seedDir & "\Backup\System created backup\" & Now.Year.ToString + "_" + Now.Month.ToString + "_" + Now.Day.ToString
 
         ' The folder is named year_month_day without zero padding, so month 3 and day 5 end in
         ' _3_5.

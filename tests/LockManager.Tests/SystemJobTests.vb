@@ -115,6 +115,10 @@ Public Class SystemJobTests
         Assert.False(File.Exists(siteFile & ".temp"))
         Assert.Equal(7, CardSector)
 
+        ' A backup folder of today's in the chosen folder is not the program's own.
+        Dim ownBackup = Path.Combine(folder, "Database", "Backup", "System created backup")
+        If Directory.Exists(ownBackup) Then Directory.Delete(ownBackup, True)
+        Directory.CreateDirectory(Path.Combine(dated, "Backup", "System created backup", Now.Year & "_" & Now.Month & "_" & Now.Day))
         dialogAnswers.Enqueue(Sub(d) CType(d, FolderBrowserDialog).SelectedPath = dated)
         onModal.Enqueue(Sub(f)
                             Dim r = CType(f, frmRestoreDB)
