@@ -151,7 +151,7 @@ Public Class frmSite
                 ' g_SiteName is set before Close so that FormClosing loads this site.
                 g_SiteName = dgvSite.CurrentRow.Cells("colSiteName").Value.ToString
                 frmMain.tsSite.Text = g_SiteName
-                frmLogin.cboSite.Items.Add(g_SiteName)
+                If Not frmLogin.cboSite.Items.Contains(g_SiteName) Then frmLogin.cboSite.Items.Add(g_SiteName)
                 frmLogin.cboSite.Text = g_SiteName
                 Me.Close()
             Else
