@@ -149,6 +149,8 @@ Partial Public Class frmUSBLock
 
 
             If USBLock.DeviceAttached = False Then
+                Cursor = Cursors.Default
+                gbReadEvents.Visible = False
                 MsgBox(My.Resources.Resources.msgLockNotFound)
                 Exit Sub
             End If
@@ -252,7 +254,7 @@ Partial Public Class frmUSBLock
                             Exit For
                         End If
                     Else
-                        MsgBox(My.Resources.Resources.Requestedmemorylocation & intAddress.ToString & vbCrLf & My.Resources.Resources.Returnedmemorylocation & BitConverter.ToInt32(Ret, 4).ToString)
+                        MsgBox(My.Resources.Resources.Requestedmemorylocation & intAddress.ToString & vbCrLf & My.Resources.Resources.Returnedmemorylocation & intTemp.ToString)
                         Exit For
                     End If
                 Else 'rx nok
