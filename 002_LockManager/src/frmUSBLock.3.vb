@@ -302,7 +302,7 @@ Partial Public Class frmUSBLock
                             End If
                         Else
                             'Go vrakja pogresna lokacija vo memorija,verojatno nema nov event zapisan vo Reader-Memory                        
-                            MsgBox(My.Resources.Requestedmemorylocation & intCounter.ToString & vbCrLf & My.Resources.Returnedmemorylocation & BitConverter.ToInt32(byteResponse, 4).ToString)
+                            MsgBox(My.Resources.Requestedmemorylocation & intCounter.ToString & vbCrLf & My.Resources.Returnedmemorylocation & intRead.ToString)
                             Exit For
                         End If
                     Else
