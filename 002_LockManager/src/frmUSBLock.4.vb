@@ -464,6 +464,8 @@ Partial Public Class frmUSBLock
 
                 If rowLock.Item("Task" & (i + 1).ToString & "WD").ToString <> "" Then
                     bCredit = CByte(rowLock.Item("Task" & (i + 1).ToString & "WD"))
+                Else
+                    bCredit = 0
                 End If
 
                 ' Here bit j maps straight to column j + 2, with bit 7 landing in column 9. This
