@@ -141,10 +141,10 @@ Partial Public Class frmUSBLock
             byMACB(7) = BitConverter.GetBytes(intEvents)(1)
 
             If Backlight Then
-                ' Only bit 0 of this byte is changed.
-                byMACB(8) = byMACB(8) Or 1
+                ' Only bit 0 of this byte is used.
+                byMACB(8) = 1
             Else
-                byMACB(8) = byMACB(8) And Not (1)
+                byMACB(8) = 0
             End If
             If TimeAlarm Then
                 byMACB(9) = &HFF
