@@ -142,6 +142,9 @@ Partial Public Class frmUSBLock
                 ' Byte and throws.
                 Plain(4) = intCreditReduce And &HFF
                 Plain(5) = intCreditReduce >> 8
+            Else
+                Plain(4) = &H0
+                Plain(5) = &H0
             End If
 
             ' BitConverter is little-endian on Windows, so 300 gives &H2C then &H01.
@@ -149,9 +152,9 @@ Partial Public Class frmUSBLock
             Plain(7) = BitConverter.GetBytes(intEvents)(1)
 
             If Backlight Then
-                Plain(8) = Plain(8) Or &H1
+                Plain(8) = &H1
             Else
-                Plain(8) = Plain(8) And &HFE
+                Plain(8) = &H0
             End If
 
             If TimeAlarm Then
