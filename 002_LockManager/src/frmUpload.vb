@@ -64,7 +64,7 @@ Public Class frmUpload
     End Sub
 
     Private Sub dgvSites_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvSites.CellClick
-        If e.ColumnIndex <> colCommit.Index Then Exit Sub
+        If e.ColumnIndex <> colCommit.Index OrElse e.RowIndex < 0 Then Exit Sub
 
         Me.Cursor = Cursors.WaitCursor
         Dim fileName As String = dgvSites(colSite.Index, e.RowIndex).Value.ToString()
