@@ -121,9 +121,10 @@ Public Class frmUsers
             tabUser.Enabled = False
             Edit = False
             AddNew = False
-            ' subSetData resets only the name. Other fields are reloaded only when the current
-            ' cell actually changes.
+            ' subSetData resets only the name. The other fields are reloaded through the
+            ' CurrentCellChanged handler.
             If Not IsNothing(dgvUsers.CurrentRow) Then subSetData(dgvUsers.CurrentRow.Index)
+            If Not IsNothing(dgvUsers.CurrentRow) Then dgvUsers_CurrentCellChanged(dgvUsers, EventArgs.Empty)
         Catch ex As Exception
             MsgBox("Error in " & System.Reflection.MethodBase.GetCurrentMethod().Name & ", Exception:  ," & ex.Message)
         End Try
@@ -444,7 +445,11 @@ Public Class frmUsers
     End Sub
 
     Private Sub btnAddPicture_Click(sender As Object, e As EventArgs) Handles btnAddPicture1.Click
-        If ofdFoto.ShowDialog() = DialogResult.OK Then subInsertImageToUser(System.Drawing.Image.FromFile(ofdFoto.FileName))
+        If ofdFoto.ShowDialog() = DialogResult.OK Then
+            Using img As System.Drawing.Image = System.Drawing.Image.FromFile(ofdFoto.FileName)
+                subInsertImageToUser(img)
+            End Using
+        End If
     End Sub
 
     Private Sub btnCard_Click(sender As Object, e As EventArgs) Handles btnCard.Click
@@ -1049,6 +1054,10 @@ Public Class frmUsers
     End Sub
 
     Private Sub btnCreditHistory_Click(sender As Object, e As EventArgs) Handles btnCreditHistory.Click
+        If IsNothing(dgvUsers.CurrentRow) Then
+            MsgBox(My.Resources.msgSelectUser)
+            Exit Sub
+        End If
         frmCreditHistory.lblUser2.Text = dgvUsers.CurrentRow.Cells(1).Value.ToString
         frmCreditHistory.ShowDialog()
     End Sub

@@ -428,8 +428,15 @@ Public Class RecordScreenTests
         f.cboSearchUser.SelectedItem = "Anna"
         Press(f, f.btnEdit)
         f.txtTel.Text = "555"
+        f.cbToggle.Checked = True
         Press(f, f.btnAdd)
         Assert.Equal("555", Rows("SELECT * FROM USERS WHERE NAME = 'Anna'")(0)("TEL").ToString)
+        ' An add cancelled leaves none of its defaults for the next edit to save.
+        Press(f, f.btnAdd)
+        Press(f, f.btnExit)
+        Press(f, f.btnEdit)
+        Press(f, f.btnAdd)
+        Assert.True(CBool(Rows("SELECT * FROM USERS WHERE NAME = 'Anna'")(0)("TOGGLE")))
 
         onModal = Sub(filter)
                       CType(filter, frmUsersFilter).cboDepartment.SelectedValue = 2
