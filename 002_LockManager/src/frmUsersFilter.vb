@@ -47,6 +47,8 @@ Public Class frmUsersFilter
             End If
             If modDB.strUsersFilter <> "" Then
                 frmUsers.lblSearchFilter.Visible = True
+            Else
+                frmUsers.lblSearchFilter.Visible = False
             End If
 
         Catch ex As Exception
