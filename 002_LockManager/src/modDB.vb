@@ -39,7 +39,7 @@ Module modDB
             ' with current 5 runs steps 2, 3 and 4 and stores 3, 4 and 5 in turn. If a step
             ' throws, the loop stops and the stored version is the last completed one, so that
             ' step runs again next time.
-            Do Until DB_V_Read = DB_V_Current
+            Do While DB_V_Read < DB_V_Current
                 Select Case DB_V_Read
                     Case 1
                         If CheckIfTableExist("LIFT") = False Then

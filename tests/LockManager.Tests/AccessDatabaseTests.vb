@@ -42,6 +42,10 @@ Public Class AccessDatabaseTests
         CheckDBVersion()
         Assert.Equal("5", tblSistem.Select("Parameter = 'Version'").First.Item("Value1").ToString)
         Assert.True(CheckIfFieldExist(tblLocks, "Holidays"))
+        ' A site of a newer version is left as it is.
+        tblSistem.Select("Parameter = 'Version'").First.Item("Value1") = "6"
+        CheckDBVersion()
+        Assert.Equal("6", tblSistem.Select("Parameter = 'Version'").First.Item("Value1").ToString)
 
         WriteProgramLOG("LOGIN", 0UI, 0)
         Dim log = Fill("select * from ProgramLog", "PROGRAMLOG")
