@@ -214,6 +214,9 @@ Partial Public Class frmLocks
                 ' 300 gives 44, 1. A larger value overflows the byte and is caught below.
                 emptyBytes(4) = CInt(txtCreditReduce.Text) And &HFF
                 emptyBytes(5) = CInt(txtCreditReduce.Text) >> 8
+            Else
+                emptyBytes(4) = 0
+                emptyBytes(5) = 0
             End If
             ' BitConverter yields the low two bytes first on little-endian Windows. For example,
             ' 300 events gives 44, 1.
@@ -275,15 +278,14 @@ Partial Public Class frmLocks
 
             Dim nBlock As Integer = 0
             ' Two sectors of three 16-byte blocks hold 96 bytes, which is 24 holidays at 4 bytes
-            ' each. A 25th enabled holiday raises an index exception before any holiday block is
-            ' written. Unused slots stay zero.
+            ' each; enabled holidays past the 24th are not written. Unused slots stay zero.
             Dim hol(96) As Byte
             For j = 0 To 96
                 hol(j) = &H0
             Next
             nBlock = 0
             For Each row As DataRow In tblHolidays.Rows
-                If row.Item("Enabled") Then  '<------ ignore disabled holidays
+                If row.Item("Enabled") AndAlso nBlock + 3 < 96 Then  '<------ ignore disabled holidays
                     Dim h1 As Date = row.Item("DateFrom")
                     Dim h2 As Date = row.Item("DateTo")
                     Dim dFromDay, dFromMonth, dToDay, dToMonth As Byte

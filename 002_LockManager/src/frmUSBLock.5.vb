@@ -134,6 +134,9 @@ Partial Public Class frmUSBLock
                 ' Credit reduction is sent as two bytes, low byte first, so it must fit in 16
                 ' bits.
                 byMACB(5) = intCreditReduce >> 8
+            Else
+                byMACB(4) = &H0
+                byMACB(5) = &H0
             End If
 
             ' Low two bytes of intEvents, in machine byte order.
@@ -263,9 +266,9 @@ Partial Public Class frmUSBLock
             intX = 0
             For Each rowHoliday As DataRow In tblHolidays.Rows
                 ' Each enabled period takes four bytes: start day, start month, end day, end
-                ' month; the year is dropped. Only 24 periods fit; a 25th writes past index 96 and
-                ' ends in the Catch.
-                If rowHoliday.Item("Enabled") Then
+                ' month; the year is dropped. Only 24 periods fit; enabled periods past the 24th
+                ' are not sent.
+                If rowHoliday.Item("Enabled") AndAlso intX + 3 < 96 Then
                     dateDateFrom = rowHoliday.Item("DateFrom")
                     dateDateTo = rowHoliday.Item("DateTo")
 

@@ -263,16 +263,15 @@ Partial Public Class frmUSBLock
             Dim holMF As Byte
             Dim holMT As Byte
             ' 97 slots, of which 96 are sent (two sectors of three 16-byte blocks). Each enabled
-            ' holiday takes 4 bytes, so 24 fit. A 25th enabled row throws IndexOutOfRangeException
-            ' into the Catch, after the earlier packets were already accepted. Unused slots are
-            ' sent as zero.
+            ' holiday takes 4 bytes, so 24 fit; enabled rows past the 24th are not sent. Unused
+            ' slots are sent as zero.
             Dim Days(96) As Byte
             For i As Integer = 0 To 96
                 Days(i) = &H0
             Next
             intHolidays = 0
             For Each row As DataRow In tblHolidays.Rows
-                If CBool(row("Enabled")) Then
+                If CBool(row("Enabled")) AndAlso intHolidays + 3 < 96 Then
                     Dim datefrom As Date = row("DateFrom")
                     Dim dateto As Date = row("DateTo")
                     holDF = datefrom.Day
