@@ -357,6 +357,9 @@ Partial Public Class frmUSBLock
                         Exit For
                     End If
                 Next
+            Else
+                Cursor = Cursors.Default
+                gbReadBL.Visible = False
             End If
             lblBlacklistTotal.Text = "Total number of blacklisted cards: " & dgvBLEvents.Rows.Count
         Catch ex As Exception
