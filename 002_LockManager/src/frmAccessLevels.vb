@@ -117,7 +117,7 @@ Public Class frmAccessLevels
         ' level does not collide with itself.
         If editAL <> txtAL.Text Then
             ' Single quotes are doubled so the name cannot break the DataTable filter expression.
-            findRow = tblAccessLevels.Select("NAME = " & "'" & txtAL.Text.Replace("'", "''") & "'")
+            findRow = tblAccessLevels.Select("NAME = " & "'" & txtAL.Text.Replace("'", "''") & "'" & If(Edit, " AND REDBR <> " & dgvAL.CurrentRow.Cells("colID").Value.ToString, ""))
             If findRow.Length >= 1 Then
                 MsgBox(My.Resources.msgAccessLevelExist)
                 Exit Sub

@@ -23,7 +23,7 @@ Partial Public Class frmLocks
             ' The duplicate check runs only when the name differs from editLock, so saving under
             ' the unchanged name passes.
             If editLock <> txtLockName.Text Then
-                findRow = tblLocks.Select("NAME = '" & txtLockName.Text.Replace("'", "''") & "'")
+                findRow = tblLocks.Select("NAME = '" & txtLockName.Text.Replace("'", "''") & "'" & If(Edit, " AND LOCKID <> " & dgvLocks.CurrentRow.Cells("LOCKID").Value.ToString, ""))
                 If findRow.Length > 0 Then
                     MsgBox(My.Resources.msgLockExists)
                     Exit Sub

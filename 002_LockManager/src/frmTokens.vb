@@ -61,7 +61,7 @@ Public Class frmTokens
         ' Select filter.
         cmd.CommandText = "SELECT * FROM TOKENS ORDER BY ID ASC"
         FillTable("TOKENS")
-        findRow = tblTokens.Select("TOKENNAME = '" & Replace(txtTokenName.Text, "'", "''") & "'")
+        findRow = tblTokens.Select("TOKENNAME = '" & Replace(txtTokenName.Text, "'", "''") & "'" & If(Edit, " AND ID <> " & dgvTokens.CurrentRow.Cells("colID").Value.ToString, ""))
 
         If findRow.Length >= 1 Then
             MsgBox(My.Resources.msgTokenExist)

@@ -348,7 +348,7 @@ Public Class frmUsers
         Else
             If strEditUser <> txtName.Text Then
                 ' Single quotes are doubled so names like O'Neil work in the DataTable expression.
-                findRow = tblUsers.Select("USERS.NAME = " & "'" & txtName.Text.Replace("'", "''") & "'")
+                findRow = tblUsers.Select("USERS.NAME = " & "'" & txtName.Text.Replace("'", "''") & "' AND USERS.REDBR <> " & intUserID)
                 If findRow.Length > 0 Then
                     MsgBox(My.Resources.msgUserExists)
                     Exit Sub
