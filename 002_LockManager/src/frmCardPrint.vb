@@ -207,7 +207,7 @@ Public Class frmCardPrint
                             Case strDataItem = "Name", strDataItem Like "Detail*"
                                 strText = rowUserForPrint(strDataItem).ToString
                             Case strDataItem = "Department"
-                                drUser = If(IsDBNull(rowUserForPrint("Department")), Nothing, tblDepartments.Select("Redbr = " & CStr(rowUserForPrint("Department").ToString)).FirstOrDefault)
+                                drUser = If(IsDBNull(rowUserForPrint("Department")), Nothing, tblDepartments.Select("Redbr = " & rowUserForPrint("Department").ToString).FirstOrDefault)
                                 If Not drUser Is Nothing Then strText = drUser("Name").ToString
                             Case strDataItem = "AccessLevel"
                                 Select Case CType(rowUserForPrint("AccessLevel"), Integer)
