@@ -12,7 +12,7 @@ Partial Public Class frmMainID
             Dim dtD As DataTable = Nothing
 
             Using vFs As New FileStream(strFullPathFileName, FileMode.Open, FileAccess.Read)
-                Dim objBinaryFormatter As New BinaryFormatter()
+                Dim objBinaryFormatter As New BinaryFormatter With {.Binder = New DesignBinder}
                 dtD = DirectCast(objBinaryFormatter.Deserialize(vFs), DataTable)
                 objBinaryFormatter = Nothing
             End Using

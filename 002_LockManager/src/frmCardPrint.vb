@@ -411,7 +411,7 @@ Public Class frmCardPrint
             Using strm As New System.IO.FileStream(My.Application.Info.DirectoryPath & "\Card designs\" & _
                                                    tscomboDesign.Text & ".idcard", _
                                                    System.IO.FileMode.Open, System.IO.FileAccess.Read)
-                Dim binary As New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter
+                Dim binary As New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter With {.Binder = New DesignBinder}
                 dtDesign = binary.Deserialize(strm)
                 binary = Nothing
             End Using
