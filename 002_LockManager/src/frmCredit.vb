@@ -76,10 +76,6 @@ Public Class frmCredit
                 MsgBox(My.Resources.msgCreditmaximumvalue)
             Else
 
-                ' intDolzi and intPobaruva are set in txtAmount_TextChanged, and one of them is
-                ' always zero.
-                cmd.CommandText = "INSERT INTO CREDIT (Datum,UserID,OperatorID,CardID,Dolzi,Pobaruva) VALUES (#" & Date.Now.ToString("M/d/yyyy HH:mm", System.Globalization.CultureInfo.InvariantCulture) & "#," & intUserID & "," & intOperator & "," & lngCardID & "," & intDolzi & "," & intPobaruva & ")"
-                ExecuteQuery()
                 txtAmount.Text = ""
 
                 Dim byteBlockData(15) As Byte
@@ -137,6 +133,10 @@ Public Class frmCredit
                     Exit Sub
                 End If
 
+                ' intDolzi and intPobaruva are set in txtAmount_TextChanged, and one of them is
+                ' always zero. The row is logged only once the card holds the new balance.
+                cmd.CommandText = "INSERT INTO CREDIT (Datum,UserID,OperatorID,CardID,Dolzi,Pobaruva) VALUES (#" & Date.Now.ToString("M/d/yyyy HH:mm", System.Globalization.CultureInfo.InvariantCulture) & "#," & intUserID & "," & intOperator & "," & lngCardID & "," & intDolzi & "," & intPobaruva & ")"
+                ExecuteQuery()
                 frmUsers.lblCreditAmount1.Text = intInitial.ToString
 
                 cmd.CommandText = "UPDATE USERS SET CREDITENABLED = " & True & ", CREDITAMOUNT = " & intInitial & " WHERE REDBR = " & intUserID & ""

@@ -166,6 +166,17 @@ Public Class CardJobTests
         cmd.CommandText = "select CREDITAMOUNT from USERS where REDBR = 1"
         FillTable("TEMP")
         Assert.Equal(0, CInt(tblTEMP.Rows(0)(0)))
+        ' A card whose sector no longer opens with the site's key: the history gains no row.
+        Dim card = Path.Combine(folder, "DesktopCard.txt")
+        Dim trailer = (g_byteCardSector * 4 + 3) & "="
+        File.WriteAllLines(card, File.ReadAllLines(card).Select(Function(l) If(l.StartsWith(trailer), trailer & "111111111111" & l.Substring(trailer.Length + 12), l)))
+        Dim c = Global.LockManager.My.MyProject.Forms.frmCredit
+        c.cbAdd.Checked = True
+        c.txtAmount.Text = "10"
+        Press(c, c.btnSave)
+        cmd.CommandText = "select * from CREDIT"
+        FillTable("TEMP")
+        Assert.Equal(3, tblTEMP.Rows.Count)
     End Sub
 
     <Fact>
